@@ -1,0 +1,54 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnInserisciTabella As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbstampanti As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents cmbFormatoCarta As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents EvidenziaRigaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEvidenzia As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnRimuoviEvidenziazione As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton12 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents pnlRighello As System.Windows.Forms.Panel
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents PrintPreviewControl1 As System.Windows.Forms.PrintPreviewControl
+    Friend WithEvents numMargineInferiore As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numMargineSuperiore As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numMargineDestro As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numMargineSinistro As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton13 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton14 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton15 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton16 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MenuFileRecenti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SupportiAPPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CalcolatriceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabellaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VerificaFiscaleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelezionaTuttoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PDFPlusToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton17 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents OrientamentoCartaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BtnCambiaOrientamento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton18 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton19 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CopiaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IncollaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TagliaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelezionaTuttoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IncollaImmagineToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class
