@@ -63,13 +63,13 @@ Public Class Form1
             Me.Text = ass1 & " - " & "2.0.30"
 
             datax = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\"
-            dire = My.Computer.FileSystem.SpecialDirectories.Temp + "\"
-            datamioy = My.Computer.FileSystem.SpecialDirectories.Temp + "\"
-            datamio = My.Computer.FileSystem.SpecialDirectories.Temp + "\"
+            dire = My.Computer.FileSystem.SpecialDirectories.Temp + "/"
+            datamioy = My.Computer.FileSystem.SpecialDirectories.Temp + "/"
+            datamio = My.Computer.FileSystem.SpecialDirectories.Temp + "/"
             ' The folder is created before erasefile so GetFiles has a directory to read. datamio
-            ' ends with a backslash; datamioy does not.
+            ' ends with a separator; datamioy does not.
             System.IO.Directory.CreateDirectory(datamio & "file_pass_pdf\")
-            datamio = datamio & "file_pass_pdf\"
+            datamio = datamio & "file_pass_pdf/"
             datamioy = datamioy & "file_pass_pdf"
 
             ' Clears renders left in datamio by an earlier run; only *.bmp files are matched.
@@ -110,16 +110,16 @@ Public Class Form1
             ' Dir$ returns "" when the file is absent. If both files exist, the PNG is loaded
             ' second and is the one kept.
             If Dir$(dire & "torsalor24\pdf.bmp") <> "" Then
-                Me.PictureBox1.Image = Image.FromFile(dire & "torsalor24\pdf.bmp")
-                n_immagine = dire & "torsalor24\pdf.bmp"
+                Me.PictureBox1.Image = Image.FromFile(dire & "torsalor24/pdf.bmp")
+                n_immagine = dire & "torsalor24/pdf.bmp"
                 Button9.Enabled = False
                 nuovo = ""
 
                 reg_scal()
             End If
             If Dir$(dire & "torsalor24\pdf.png") <> "" Then
-                Me.PictureBox1.Image = Image.FromFile(dire & "torsalor24\pdf.png")
-                n_immagine = dire & "torsalor24\pdf.png"
+                Me.PictureBox1.Image = Image.FromFile(dire & "torsalor24/pdf.png")
+                n_immagine = dire & "torsalor24/pdf.png"
                 Button9.Enabled = False
                 nuovo = ""
 
@@ -796,7 +796,7 @@ Public Class Form1
 
             ' A pasted image goes through the same file as one found at startup, so controlla and
             ' format_immagine can read it by path.
-            PIC.Image.Save(dire & "torsalor24\pdf.bmp", ImageFormat.Bmp)
+            PIC.Image.Save(dire & "torsalor24/pdf.bmp", ImageFormat.Bmp)
             controlla()
         Catch ex As System.Exception
 

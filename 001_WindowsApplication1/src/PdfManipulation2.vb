@@ -40,7 +40,7 @@ Module PdfManipulation2
         Dim reader As New PdfReader(src)
         Using fs As New FileStream(dst, FileMode.Create)
             Dim stamper As New PdfStamper(reader, fs)
-            Dim pagina As iTextSharp.text.Rectangle = reader.GetPageSize(1)
+            Dim pagina As iTextSharp.text.Rectangle = reader.GetPageSizeWithRotation(1)
             Dim immagine As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(img)
             If centrata Then
                 immagine.SetAbsolutePosition((pagina.Width - immagine.ScaledWidth) / 2, (pagina.Height - immagine.ScaledHeight) / 2)

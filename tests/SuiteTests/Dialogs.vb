@@ -1,0 +1,55 @@
+Imports System.Reflection
+
+''' <summary>
+''' Answers the modal windows that the programs open (file dialogs, message boxes) the way a
+''' person would: a file dialog gets a path and OK, a message box gets the given button, and
+''' every message text is kept for the test to read.
+''' </summary>
+Public Class Dialogs
+    Implements IDisposable
+
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly files As New Queue(Of String)
+    Private ReadOnly timer As New Timer()
+    Public Answer As DialogResult = DialogResult.OK
+
+    Public Sub New(ParamArray paths() As String)
+        For Each p In paths
+            files.Enqueue(p)
+        Next
+        timer.Interval = 150
+        AddHandler timer.Tick, AddressOf tick
+        timer.Start()
+    End Sub
+
+    Private Sub tick(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Modal Then Continue For
+            Dim name As String = f.GetType().Name
+            If name = "MessageBoxForm" Then
+                Dim testo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Messages.Add(If(testo IsNot Nothing, CStr(testo.GetValue(f)), f.Text))
+                f.DialogResult = Answer
+            ElseIf name = "DialogForm" Then
+                Dim owner = TryCast(f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), FileDialog)
+                If owner Is Nothing Then Continue For
+                If files.Count > 0 Then
+                    Dim campo = CType(campo_privato(owner, "fileNameComboBox"), ComboBox)
+                    campo.Text = files.Dequeue()
+                    CType(campo_privato(owner, "openSaveButton"), Button).PerformClick()
+                Else
+                    f.DialogResult = DialogResult.Cancel
+                End If
+            End If
+        Next
+    End Sub
+
+    Private Shared Function campo_privato(o As Object, nome As String) As Object
+        Return GetType(FileDialog).GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        timer.Stop()
+        timer.Dispose()
+    End Sub
+End Class
