@@ -602,7 +602,7 @@ Public Class Form2
             Dim nn As New System.Drawing.Bitmap(f3)
 
 
-            Dim nnx As System.Drawing.Bitmap = ZallaTia_IMMAGINE_RIDIMENSIONA(nn, grande, grande, True)
+            Dim nnx As System.Drawing.Bitmap = IngAC_IMMAGINE_RIDIMENSIONA(nn, grande, grande, True)
 
             Clipboard.SetImage(nnx)
 
