@@ -34,8 +34,11 @@ Public Class Dialogs
                 Dim owner = TryCast(f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), FileDialog)
                 If owner Is Nothing Then Continue For
                 If files.Count > 0 Then
+                    ' "path|N" also picks the N-th file type of the dialog's filter.
+                    Dim voce() As String = files.Dequeue().Split("|"c)
+                    If voce.Length > 1 Then CType(campo_privato(owner, "fileTypeComboBox"), ComboBox).SelectedIndex = CInt(voce(1)) - 1
                     Dim campo = CType(campo_privato(owner, "fileNameComboBox"), ComboBox)
-                    campo.Text = files.Dequeue()
+                    campo.Text = voce(0)
                     CType(campo_privato(owner, "openSaveButton"), Button).PerformClick()
                 Else
                     f.DialogResult = DialogResult.Cancel

@@ -104,6 +104,22 @@ Public Class Tests001
     End Sub
 
     <Fact>
+    Public Sub Fitted_picture_prints_on_the_pdf_printer()
+        Dim f = Avvia()
+        ApriImmagine(f)
+        Module1.stamp = Module1.n_immagine
+        Dim s As New stampa()
+        Using d As New Dialogs()
+            s.Show()
+            Dim prima = Tests004Stampa.StampeFatte()
+            s.btnStampa.PerformClick()
+            Assert.True(Tests004Stampa.NuovaStampa(prima))
+            Assert.Empty(d.Messages)
+        End Using
+        s.Close()
+    End Sub
+
+    <Fact>
     Public Sub Picture_handed_over_by_the_editor_is_loaded_at_start()
         Avvia().Close()
         Dim consegna = Path.Combine(Path.GetTempPath(), "torsalor24", "pdf.png")
