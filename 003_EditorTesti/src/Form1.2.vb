@@ -25,10 +25,6 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' This is WM_USER (&amp;H400) + 57.
-    ''' </summary>
-    Const EM_FORMATRANGE As Integer = &H400 + 57
-    ''' <summary>
     ''' Sequential layout mirrors the Win32 structures, so field order and Integer sizes must not
     ''' change.
     ''' </summary>
@@ -52,10 +48,6 @@ Partial Public Class Form1
         Public rcPage As RECT
         Public chrg As CHARRANGE
     End Structure
-    <DllImport("user32.dll", CharSet:=CharSet.Auto)>
-    Private Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal msg As Integer,
-                                        ByVal wp As Integer, ByVal lp As IntPtr) As Integer
-    End Function
 
     Private WithEvents printDoc As New PrintDocument()
     Dim textToPrint As String = ""
@@ -614,7 +606,7 @@ Partial Public Class Form1
     End Sub
     Private Sub AdvancedRichTextBoxn1_SelectionChanged(
        sender As Object,
-       e As EventArgs)
+       e As EventArgs) Handles AdvancedRichTextBoxn1.SelectionChanged
         ' A plain caret move sets where the next search begins. A selection, such as a highlighted
         ' match, leaves the saved position alone.
         If AdvancedRichTextBoxn1.SelectionLength = 0 Then

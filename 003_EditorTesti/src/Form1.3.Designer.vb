@@ -28,24 +28,4 @@ Partial Class Form1
     Friend WithEvents INFODocumentoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents InfoMarginiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
-    Private Structure CHARRANGE
-        Public cpMin As Integer
-        Public cpMax As Integer
-    End Structure
-
-    Private Structure FORMATRANGE
-        Public hdc As IntPtr
-        Public hdcTarget As IntPtr
-        Public rc As Form1.RECT
-        Public rcPage As Form1.RECT
-        Public chrg As Form1.CHARRANGE
-    End Structure
-
-    Private Structure RECT
-        Public Left As Integer
-        Public Top As Integer
-        Public Right As Integer
-        Public Bottom As Integer
-    End Structure
-
 End Class
