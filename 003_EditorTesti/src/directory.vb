@@ -10,7 +10,7 @@ Module directory
     ''' <summary>True when the page is landscape.</summary>
     Public oriente As Boolean
     ''' <summary>The folder the program runs from, ending with a separator.</summary>
-    Public paty As String = AppDomain.CurrentDomain.BaseDirectory
+    Public paty As String = Path.GetDirectoryName(GetType(directory).Assembly.Location) & Path.DirectorySeparatorChar
     ''' <summary>The temporary RTF that btnsel writes and Form3 loads.</summary>
     Public fpass As String = Path.Combine(Path.GetTempPath(), "editor_testi", "pass_sel.rtf")
     ''' <summary>The page image that Form3 hands to PDF TorsaLor, which loads it at start.</summary>

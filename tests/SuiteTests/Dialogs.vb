@@ -43,9 +43,16 @@ Public Class Dialogs
                 Else
                     f.DialogResult = DialogResult.Cancel
                 End If
+            ElseIf Not Known.Contains(name) Then
+                ' Any other modal window (an InputBox): its OK button.
+                Dim ok = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK OrElse b.Text.Replace("&", "") = "OK")
+                If ok IsNot Nothing Then ok.PerformClick()
             End If
         Next
     End Sub
+
+    ''' <summary>The programs' own forms, which a test drives itself.</summary>
+    Public Shared ReadOnly Known As New HashSet(Of String) From {"Form1", "Form2", "Form3", "Form4", "Form8", "stampa", "SplashScreen1", "Dialog1", "AboutBox1"}
 
     Private Shared Function campo_privato(o As Object, nome As String) As Object
         Return GetType(FileDialog).GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
