@@ -23,8 +23,9 @@ Public Class Dialogs
     End Sub
 
     Private Sub tick(sender As Object, e As EventArgs)
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).OrderBy(Function(x) If(x.GetType().Name = "MessageBoxForm", 0, 1)).ToList()
             If Not f.Modal Then Continue For
+            If Environment.GetEnvironmentVariable("DEBUG_DIALOGS") IsNot Nothing Then Console.WriteLine("modal " & f.GetType().FullName)
             Dim name As String = f.GetType().Name
             If name = "MessageBoxForm" Then
                 Dim testo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -39,14 +40,16 @@ Public Class Dialogs
                     If voce.Length > 1 Then CType(campo_privato(owner, "fileTypeComboBox"), ComboBox).SelectedIndex = CInt(voce(1)) - 1
                     Dim campo = CType(campo_privato(owner, "fileNameComboBox"), ComboBox)
                     campo.Text = voce(0)
-                    CType(campo_privato(owner, "openSaveButton"), Button).PerformClick()
+                    ' Posted, not called: the dialog may open a message box of its own (overwrite?).
+                    Dim salva = CType(campo_privato(owner, "openSaveButton"), Button)
+                    f.BeginInvoke(New Action(AddressOf salva.PerformClick))
                 Else
                     f.DialogResult = DialogResult.Cancel
                 End If
             ElseIf Not Known.Contains(name) Then
                 ' Any other modal window (an InputBox): its OK button.
                 Dim ok = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK OrElse b.Text.Replace("&", "") = "OK")
-                If ok IsNot Nothing Then ok.PerformClick()
+                If ok IsNot Nothing Then f.BeginInvoke(New Action(AddressOf ok.PerformClick))
             End If
         Next
     End Sub
