@@ -132,28 +132,13 @@ Public Class Tests001
 End Class
 
 Public Class Tests001Form4
-    Private Shared Function Pdf(nome As String, pagine As Integer, testo As String) As String
-        Dim p = NuovoFile(nome)
-        Dim doc As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4)
-        Using fs As New FileStream(p, FileMode.Create)
-            iTextSharp.text.pdf.PdfWriter.GetInstance(doc, fs)
-            doc.Open()
-            For i = 1 To pagine
-                doc.Add(New iTextSharp.text.Paragraph(testo & " " & i))
-                doc.NewPage()
-            Next
-            doc.Close()
-        End Using
-        Return p
-    End Function
-
     <Fact>
     Public Sub Merge_keeps_the_list_order_and_sums_the_pages()
         ConfigHome("Software TorsaLor")
         Dim f As New Form4()
         f.Show()
-        Dim a = Pdf("uno.pdf", 2, "Primo")
-        Dim b = Pdf("due.pdf", 1, "Secondo")
+        Dim a = Tests004.Pdf("uno.pdf", "Primo 1", "Primo 2")
+        Dim b = Tests004.Pdf("due.pdf", "Secondo 1")
         Using d As New Dialogs(b, a)
             f.Button1.PerformClick()
             f.Button1.PerformClick()
