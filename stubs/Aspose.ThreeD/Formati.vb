@@ -431,7 +431,9 @@ Namespace Aspose.ThreeD
                 File.WriteAllText(fileName, json)
                 Return
             End If
-            Dim parte As Byte() = Encoding.UTF8.GetBytes(json.PadRight((Encoding.UTF8.GetByteCount(json) + 3) \ 4 * 4 + json.Length - Encoding.UTF8.GetByteCount(json)))
+            ' Both chunks are padded to 4 bytes: the JSON with spaces, the binary data with zeros.
+            Dim datiJson As Byte() = Encoding.UTF8.GetBytes(json)
+            Dim parte As Byte() = datiJson.Concat(Enumerable.Repeat(CByte(32), (4 - datiJson.Length Mod 4) Mod 4)).ToArray()
             Dim coda As Integer = (4 - binari.Length Mod 4) Mod 4
             Using w As New BinaryWriter(File.Create(fileName))
                 w.Write(&H46546C67UI)

@@ -25,7 +25,6 @@ Public Class Dialogs
     Private Sub tick(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).OrderBy(Function(x) If(x.GetType().Name = "MessageBoxForm", 0, 1)).ToList()
             If Not f.Modal Then Continue For
-            If Environment.GetEnvironmentVariable("DEBUG_DIALOGS") IsNot Nothing Then Console.WriteLine("modal " & f.GetType().FullName)
             Dim name As String = f.GetType().Name
             If name = "MessageBoxForm" Then
                 Dim testo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
