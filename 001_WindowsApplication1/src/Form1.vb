@@ -398,6 +398,8 @@ Public Class Form1
         Try
 
             im_ori.Image = System.Drawing.Image.FromFile(n_immagine)
+            ' Mono does not resize a hidden AutoSize PictureBox; resc and manda read its size.
+            im_ori.Size = im_ori.Image.Size
             ' Each render gets a new name because Image.FromFile keeps its file open while
             ' PictureBox1 shows it, so the previous file could not be overwritten. Str puts a
             ' space before positive numbers: photo.jpg with numero 3 gives "photo 3.bmp".
@@ -796,6 +798,7 @@ Public Class Form1
 
             ' A pasted image goes through the same file as one found at startup, so controlla and
             ' format_immagine can read it by path.
+            System.IO.Directory.CreateDirectory(dire & "torsalor24")
             PIC.Image.Save(dire & "torsalor24/pdf.bmp", ImageFormat.Bmp)
             controlla()
         Catch ex As System.Exception
@@ -869,16 +872,23 @@ Public Class Form1
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         ' Rotate180FlipX equals a vertical flip. Both images are flipped to stay in step, but the
-        ' next format_immagine reloads them from files and drops the flip.
-        im_ori.Image.RotateFlip(RotateFlipType.Rotate180FlipX)
-        PictureBox1.Image.RotateFlip(RotateFlipType.Rotate180FlipX)
+        ' next format_immagine reloads them from files and drops the flip. Clones are flipped:
+        ' libgdiplus ignores RotateFlip on a bitmap that was already drawn.
+        Dim ori As Image = im_ori.Image.Clone(), vista As Image = PictureBox1.Image.Clone()
+        ori.RotateFlip(RotateFlipType.Rotate180FlipX)
+        vista.RotateFlip(RotateFlipType.Rotate180FlipX)
+        im_ori.Image = ori
+        PictureBox1.Image = vista
         PictureBox1.Refresh()
     End Sub
 
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         ' This is a horizontal mirror; as with Button11, a later render drops it.
-        im_ori.Image.RotateFlip(RotateFlipType.RotateNoneFlipX)
-        PictureBox1.Image.RotateFlip(RotateFlipType.RotateNoneFlipX)
+        Dim ori As Image = im_ori.Image.Clone(), vista As Image = PictureBox1.Image.Clone()
+        ori.RotateFlip(RotateFlipType.RotateNoneFlipX)
+        vista.RotateFlip(RotateFlipType.RotateNoneFlipX)
+        im_ori.Image = ori
+        PictureBox1.Image = vista
         PictureBox1.Refresh()
     End Sub
 End Class

@@ -30,6 +30,8 @@ Public Class stampa
 
         documento.PrinterSettings.PrinterName = lista_stampanti.Text
 
+        ' A preview leaves its own controller on the document; a print needs the standard one.
+        documento.PrintController = New StandardPrintController()
         documento.Print()
 
     End Sub

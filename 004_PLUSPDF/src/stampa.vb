@@ -31,6 +31,8 @@ Public Class stampa
         ' The printer chosen in the list is applied just before printing, so changing the
         ' selection later does not affect a job already sent.
         documento.PrinterSettings.PrinterName = lista_stampanti.Text
+        ' A preview leaves its own controller on the document; a print needs the standard one.
+        documento.PrintController = New StandardPrintController()
         documento.Print()
 
     End Sub

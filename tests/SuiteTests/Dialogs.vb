@@ -12,6 +12,8 @@ Public Class Dialogs
     Private ReadOnly files As New Queue(Of String)
     Private ReadOnly timer As New Timer()
     Public Answer As DialogResult = DialogResult.OK
+    ''' <summary>What a person does in the first of the programs' own forms that opens modally.</summary>
+    Public InFinestra As Action(Of Form)
 
     Public Sub New(ParamArray paths() As String)
         For Each p In paths
@@ -45,7 +47,16 @@ Public Class Dialogs
                 Else
                     f.DialogResult = DialogResult.Cancel
                 End If
-            ElseIf Not Known.Contains(name) Then
+            ElseIf TypeOf f Is PrintPreviewDialog Then
+                ' Painted (so the preview is made), then closed.
+                f.Refresh()
+                f.Close()
+            ElseIf Known.Contains(name) Then
+                If InFinestra Is Nothing Then Continue For
+                Dim azione = InFinestra
+                InFinestra = Nothing
+                f.BeginInvoke(New Action(Sub() azione(f)))
+            Else
                 ' Any other modal window (an InputBox): its OK button.
                 Dim ok = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK OrElse b.Text.Replace("&", "") = "OK")
                 If ok IsNot Nothing Then f.BeginInvoke(New Action(AddressOf ok.PerformClick))

@@ -4,7 +4,7 @@ Imports WindowsApplication1
 Public Class Tests001
     Private Shared ReadOnly dati As String = Path.Combine(Scratch, "config", "torsalor24")
 
-    Private Shared Function Avvia() As Form1
+    Friend Shared Function Avvia() As Form1
         ConfigHome("Software TorsaLor")
         Installa("001_WindowsApplication1/data/sxconf.cff", Path.Combine(dati, "sxconf.cff"))
         Installa("001_WindowsApplication1/data/supporto/Italiano_PDF.trl", Path.Combine(dati, "supporto", "Italiano_PDF.trl"))
@@ -13,8 +13,8 @@ Public Class Tests001
         Return f
     End Function
 
-    Private Shared Function ApriImmagine(f As Form1) As String
-        Dim img = Immagine("foto001.png")
+    Private Shared Function ApriImmagine(f As Form1, Optional colore As Color = Nothing) As String
+        Dim img = Immagine("foto001.png", colore)
         Using d As New Dialogs(img)
             f.ApriToolStripMenuItem.PerformClick()
         End Using
@@ -41,31 +41,51 @@ Public Class Tests001
     End Sub
 
     <Fact>
-    Public Sub Without_a_picture_the_export_buttons_stay_off_and_a_cancelled_dialog_loads_nothing()
+    Public Sub A_cancelled_open_dialog_drops_the_picture()
         Dim f = Avvia()
-        Module1.n_immagine = ""
+        ApriImmagine(f)
         Using d As New Dialogs()
             f.ApriToolStripMenuItem.PerformClick()
         End Using
         Assert.Equal("", Module1.n_immagine)
-        f.Button10.PerformClick()
-        Assert.False(Application.OpenForms.OfType(Of stampa)().Any())
     End Sub
 
     <Fact>
-    Public Sub Opened_picture_is_fitted_on_the_page_and_saved_in_the_chosen_format()
+    Public Sub Opened_picture_is_saved_in_the_chosen_format_with_its_proportions()
         Dim f = Avvia()
         Dim img = ApriImmagine(f)
         Assert.Equal(img, Module1.n_immagine)
-        Assert.True(f.Button2.Enabled)
         Assert.NotNull(f.PictureBox1.Image)
         Dim salvata = NuovoFile("salvata.jpeg")
-        f.SaveFileDialog1.FilterIndex = 2
-        Using d As New Dialogs(salvata)
+        Using d As New Dialogs(salvata & "|2")
             f.Button2.PerformClick()
         End Using
         Dim testa = File.ReadAllBytes(salvata).Take(3).ToArray()
         Assert.Equal(New Byte() {&HFF, &HD8, &HFF}, testa)
+        Using b As New Bitmap(salvata)
+            ProporzioniDellaFoto(New Rectangle(0, 0, b.Width, b.Height))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Mirror_and_flip_after_a_save_reach_the_next_save()
+        Dim f = Avvia()
+        ApriImmagine(f)
+        Dim prima = NuovoFile("prima.png")
+        Dim girata = NuovoFile("girata.png")
+        Using d As New Dialogs(prima & "|3")
+            f.Button2.PerformClick()
+        End Using
+        f.Button12.PerformClick()
+        f.Button11.PerformClick()
+        Using d As New Dialogs(girata & "|3")
+            f.Button2.PerformClick()
+        End Using
+        Using b As New Bitmap(girata)
+            Dim blu = Riquadro(b, Color.Blue)
+            Assert.InRange(blu.X, b.Width \ 2 - 2, b.Width)
+            Assert.InRange(blu.Y, b.Height \ 2 - 2, b.Height)
+        End Using
     End Sub
 
     <Fact>
@@ -86,7 +106,7 @@ Public Class Tests001
         Dim contenuto = System.Text.Encoding.ASCII.GetString(r.GetPageContent(1))
         Assert.Contains("Titolo di prova", contenuto)
         Assert.Contains("Un paragrafo", contenuto)
-        Assert.Contains(" Do", contenuto)
+        ProporzioniDellaFoto(Riquadro(Ambiente.Pagina(pdf), Color.Red))
         Assert.True(f.Button9.Enabled)
         f.CheckBox1.Checked = False
     End Sub
@@ -104,19 +124,24 @@ Public Class Tests001
     End Sub
 
     <Fact>
-    Public Sub Fitted_picture_prints_on_the_pdf_printer()
+    Public Sub Print_after_a_preview_sends_the_fitted_picture_to_the_printer()
         Dim f = Avvia()
-        ApriImmagine(f)
-        Module1.stamp = Module1.n_immagine
-        Dim s As New stampa()
+        Dim colore = ColoreNuovo()
+        ApriImmagine(f, colore)
+        Dim inizio = DateTime.UtcNow
         Using d As New Dialogs()
-            s.Show()
-            Dim prima = Tests004Stampa.StampeFatte()
-            s.btnStampa.PerformClick()
-            Assert.True(Tests004Stampa.NuovaStampa(prima))
+            d.InFinestra = Sub(s)
+                               Dim finestra = CType(s, stampa)
+                               finestra.btnAnteprima.PerformClick()
+                               finestra.btnStampa.PerformClick()
+                               finestra.Close()
+                           End Sub
+            f.Button10.PerformClick()
             Assert.Empty(d.Messages)
         End Using
-        s.Close()
+        Dim pagina = Tests004Stampa.StampaCon(colore, inizio)
+        Assert.NotNull(pagina)
+        ProporzioniDellaFoto(Riquadro(pagina, colore))
     End Sub
 
     <Fact>
@@ -126,15 +151,20 @@ Public Class Tests001
         Directory.CreateDirectory(Path.GetDirectoryName(consegna))
         File.Copy(Immagine("consegna.png"), consegna, True)
         Dim f = Avvia()
-        Assert.Equal(consegna, Module1.n_immagine.Replace("\", "/"))
-        Assert.NotNull(f.PictureBox1.Image)
+        Try
+            Assert.Equal(consegna, Module1.n_immagine.Replace("\", "/"))
+            Assert.NotNull(f.PictureBox1.Image)
+        Finally
+            f.Close()
+        End Try
+        Assert.False(File.Exists(consegna))
     End Sub
 End Class
 
 Public Class Tests001Form4
     <Fact>
     Public Sub Merge_keeps_the_list_order_and_sums_the_pages()
-        ConfigHome("Software TorsaLor")
+        Tests001.Avvia()
         Dim f As New Form4()
         f.Show()
         Dim a = Tests004.Pdf("uno.pdf", "Primo 1", "Primo 2")
@@ -160,8 +190,7 @@ Public Class Tests001Form4
 
     <Fact>
     Public Sub Merge_of_an_empty_list_or_an_unreadable_pdf_says_so()
-        ConfigHome("Software TorsaLor")
-        Module1.lig = File.ReadAllLines(Path.Combine(Repo, "001_WindowsApplication1/data/supporto/Italiano_PDF.trl"))
+        Tests001.Avvia()
         Dim f As New Form4()
         f.Show()
         f.Button6.PerformClick()

@@ -203,33 +203,41 @@ Public Class Tests004
 End Class
 
 Public Class Tests004Stampa
-    ''' <summary>Waits for the CUPS PDF printer to write one more file in ~/PDF.</summary>
-    Public Shared Function NuovaStampa(prima As Integer) As Boolean
+    ''' <summary>
+    ''' Waits for a PDF that the CUPS PDF printer writes in ~/PDF from the time given on, with the colour
+    ''' in its first page; gives that page, or Nothing.
+    ''' </summary>
+    Public Shared Function StampaCon(colore As Color, dopo As DateTime) As Bitmap
         Dim cartella = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         For i = 1 To 100
-            If Directory.Exists(cartella) AndAlso Directory.GetFiles(cartella).Length > prima Then Return True
+            If Directory.Exists(cartella) Then
+                For Each pdf In Directory.GetFiles(cartella, "*.pdf").Where(Function(x) File.GetLastWriteTimeUtc(x) >= dopo.AddSeconds(-1))
+                    Dim pagina = Ambiente.Pagina(pdf)
+                    If pagina IsNot Nothing AndAlso Not Riquadro(pagina, colore).IsEmpty Then Return pagina
+                Next
+            End If
             Threading.Thread.Sleep(200)
         Next
-        Return False
-    End Function
-
-    Public Shared Function StampeFatte() As Integer
-        Dim cartella = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Return If(Directory.Exists(cartella), Directory.GetFiles(cartella).Length, 0)
+        Return Nothing
     End Function
 
     <Fact>
-    Public Sub Chosen_image_prints_on_the_pdf_printer()
-        Tests004.Avvia()
-        PLUS_PDF.Module1.pipo = Immagine("stampa4.png")
-        Dim f As New PLUS_PDF.stampa()
-        Using d As New Dialogs()
-            f.Show()
-            Dim prima = StampeFatte()
-            f.btnStampa.PerformClick()
-            Assert.True(NuovaStampa(prima))
+    Public Sub Image_chosen_in_the_launcher_prints_after_a_preview()
+        Dim s = Tests004.Avvia()
+        Dim colore = ColoreNuovo()
+        Dim inizio = DateTime.UtcNow
+        Using d As New Dialogs(Immagine("stampa4.png", colore))
+            d.InFinestra = Sub(f)
+                               Dim finestra = CType(f, PLUS_PDF.stampa)
+                               finestra.btnAnteprima.PerformClick()
+                               finestra.btnStampa.PerformClick()
+                               finestra.Close()
+                           End Sub
+            s.Button2.PerformClick()
             Assert.Empty(d.Messages)
         End Using
-        f.Close()
+        Dim pagina = StampaCon(colore, inizio)
+        Assert.NotNull(pagina)
+        ProporzioniDellaFoto(Riquadro(pagina, colore))
     End Sub
 End Class
