@@ -49,6 +49,7 @@ Namespace Aspose.ThreeD
             Else
                 Throw NonSupportato(formato.Name)
             End If
+            If Not TutteLeMaglie(scena).Any(Function(c) c.Value.Polygons.Count > 0) Then Throw New InvalidDataException("Nessun modello in " & fileName)
         End Sub
 
         Friend Sub Scrivi(ByVal scena As Scene, ByVal fileName As String, ByVal formato As FileFormat, ByVal opzioni As Formats.SaveOptions)
@@ -372,7 +373,7 @@ Namespace Aspose.ThreeD
         ' ---------- glTF 2.0 and GLB ----------
 
         Private Sub ScriviGltf(ByVal scena As Scene, ByVal fileName As String, ByVal binario As Boolean, ByVal opzioni As Formats.GLTFSaveOptions)
-            Dim maglie = TutteLeMaglie(scena)
+            Dim maglie = TutteLeMaglie(scena).Where(Function(m) m.Value.ControlPoints.Count > 0).ToList()
             Dim dati As New MemoryStream()
             Dim bw As New BinaryWriter(dati)
             Dim viste As New List(Of String), accessori As New List(Of String), meshes As New List(Of String), nodi As New List(Of String)

@@ -14,6 +14,8 @@ Public Class Dialogs
     Public Answer As DialogResult = DialogResult.OK
     ''' <summary>What a person does in the first of the programs' own forms that opens modally.</summary>
     Public InFinestra As Action(Of Form)
+    ' A file dialog answered and not closed yet: it gets no second answer.
+    Private inCorso As Boolean
 
     Public Sub New(ParamArray paths() As String)
         For Each p In paths
@@ -33,6 +35,7 @@ Public Class Dialogs
                 Messages.Add(If(testo IsNot Nothing, CStr(testo.GetValue(f)), f.Text))
                 f.DialogResult = Answer
             ElseIf name = "DialogForm" Then
+                If inCorso OrElse f.DialogResult <> DialogResult.None Then Continue For
                 Dim owner = TryCast(f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), FileDialog)
                 If owner Is Nothing Then Continue For
                 If files.Count > 0 Then
@@ -43,7 +46,11 @@ Public Class Dialogs
                     campo.Text = voce(0)
                     ' Posted, not called: the dialog may open a message box of its own (overwrite?).
                     Dim salva = CType(campo_privato(owner, "openSaveButton"), Button)
-                    f.BeginInvoke(New Action(AddressOf salva.PerformClick))
+                    inCorso = True
+                    f.BeginInvoke(New Action(Sub()
+                                                 salva.PerformClick()
+                                                 inCorso = False
+                                             End Sub))
                 Else
                     f.DialogResult = DialogResult.Cancel
                 End If

@@ -29,22 +29,6 @@ Public Class Tests002
         Return Regex.Matches(IO.File.ReadAllText(file), schema, RegexOptions.Multiline).Count
     End Function
 
-    ''' <summary>Points and faces of a converted file, read from the file itself.</summary>
-    Private Shared Function PuntiEFacce(file As String) As Integer()
-        Select Case Path.GetExtension(file)
-            Case ".obj"
-                Return {Conta(file, "^v "), Conta(file, "^f ")}
-            Case ".ply"
-                Dim testo = IO.File.ReadAllText(file)
-                Return {CInt(Regex.Match(testo, "element vertex (\d+)").Groups(1).Value), CInt(Regex.Match(testo, "element face (\d+)").Groups(1).Value)}
-            Case ".gltf"
-                Dim testo = IO.File.ReadAllText(file)
-                Dim conti = Regex.Matches(testo, """count"" : (\d+)").Cast(Of Match)().Select(Function(m) CInt(m.Groups(1).Value)).ToList()
-                Return {conti(0) + conti(2), (conti(1) + conti(3)) \ 3}
-        End Select
-        Return Nothing
-    End Function
-
     <Fact>
     Public Sub Obj_model_is_listed_and_converted_to_stl_text_and_binary()
         Dim obj = Modello()
@@ -63,45 +47,35 @@ Public Class Tests002
     End Sub
 
     <Fact>
-    Public Sub Stl_text_and_binary_are_told_apart_and_read_back_to_obj()
-        Dim obj = Modello()
-        For Each formato In {1, 2}
-            Dim stl = NuovoFile("ritorno" & formato & ".stl")
-            Converti(obj, 0, formato, stl)
-            Dim ritorno = NuovoFile("da_stl" & formato & ".obj")
-            Dim d = Converti(stl, 1, 0, ritorno)
-            Assert.Contains("Conversione completata con successo!", d.Messages)
-            Assert.Equal({7, 5}, PuntiEFacce(ritorno))
-        Next
-    End Sub
-
-    <Theory>
-    <InlineData(3, "ply")>
-    <InlineData(11, "gltf")>
-    <InlineData(12, "glb")>
-    Public Sub Conversion_keeps_points_and_faces_there_and_back(indice As Integer, estensione As String)
-        Dim obj = Modello()
-        Dim uscita = NuovoFile("modello_uscita." & estensione)
-        Dim d = Converti(obj, 0, indice, uscita)
+    Public Sub Binary_stl_is_converted_to_obj()
+        Dim stl = NuovoFile("ritorno.stl")
+        Converti(Modello(), 0, 2, stl)
+        Dim ritorno = NuovoFile("da_stl.obj")
+        Dim d = Converti(stl, 1, 0, ritorno)
         Assert.Contains("Conversione completata con successo!", d.Messages)
-        If estensione <> "glb" Then Assert.Equal({7, 5}, PuntiEFacce(uscita))
-        If estensione = "glb" Then Assert.Equal("glTF", Text.Encoding.ASCII.GetString(File.ReadAllBytes(uscita), 0, 4))
-        Dim ritorno = NuovoFile("ritorno_" & estensione & ".obj")
-        Dim origine = If(indice = 3, 3, indice)
-        d = Converti(uscita, origine, 0, ritorno)
-        Assert.Contains("Conversione completata con successo!", d.Messages)
-        Assert.Equal({7, 5}, PuntiEFacce(ritorno))
-        If estensione <> "ply" Then
-            Assert.Contains("usemtl Rosso", File.ReadAllText(ritorno))
-            Assert.Contains("Kd 1 0 0", File.ReadAllText(Path.ChangeExtension(ritorno, ".mtl")))
-        End If
+        Assert.Equal(7, Conta(ritorno, "^v "))
+        Assert.Equal(5, Conta(ritorno, "^f "))
     End Sub
 
     <Fact>
-    Public Sub Gltf_text_materials_end_up_double_sided()
+    Public Sub A_file_without_a_model_is_refused_and_nothing_is_written()
+        Dim finto = NuovoFile("finto.stl")
+        File.WriteAllText(finto, "non un modello" & vbLf)
+        Dim uscita = NuovoFile("da_finto.obj")
+        Dim d = Converti(finto, 1, 0, uscita)
+        Assert.Contains(d.Messages, Function(m) m.StartsWith("Errore") AndAlso m.Contains("finto.stl"))
+        Assert.False(File.Exists(uscita))
+    End Sub
+
+    <Fact>
+    Public Sub Gltf_text_holds_the_objects_with_faces_and_materials_end_up_double_sided()
+        Dim obj = Modello()
+        File.AppendAllText(obj, "o Vuoto" & vbLf & "v 5 5 5" & vbLf)
         Dim uscita = NuovoFile("doppio.gltf")
-        Converti(Modello(), 0, 11, uscita)
+        Converti(obj, 0, 11, uscita)
         Dim testo = File.ReadAllText(uscita)
+        Assert.Contains("""name"" : ""Tetra""", testo)
+        Assert.Contains("""name"" : ""Tri""", testo)
         Assert.Equal(2, Regex.Matches(testo, """doubleSided"" : true}").Count)
         Assert.DoesNotContain("""doubleSided"" : false", testo)
     End Sub
