@@ -688,6 +688,8 @@ Public Class Form2
             ' A new preview dialog is built on PrintDocument1, with the printer taken from the
             ' combo box. BeginPrint resets the position for every preview.
             PrintDocument1.PrinterSettings.PrinterName = ToolStripComboBox1.Text
+            ' Mono's preview keeps its controller on the document; a new preview needs the standard one.
+            PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController()
             stampaAnteprima.ShowDialog(Me)
         Catch ex As Exception
             MessageBox.Show(lig(96), lig(43), MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -76,6 +76,7 @@ Module Module1
                 lingoff = False
             End If
         Catch ex As Exception
+            FileClose(1)
             lingoff = True
         End Try
     End Sub

@@ -22,21 +22,27 @@ Module PdfManipulation2
 
     ''' <summary>
     ''' Writes dst: every page of origine with the image filigrana centred on it at opacity vtra
-    ''' (0–1).
+    ''' (0–1), then says whether it succeeded, as Form4's other routines do.
     ''' </summary>
     Public Sub AddWatermarkImage(ByVal origine As String, ByVal dst As String, ByVal filigrana As String)
-        Dim reader As New PdfReader(origine)
-        Using fs As New FileStream(dst, FileMode.Create)
-            Dim stamper As New PdfStamper(reader, fs)
+        Try
+            Dim reader As New PdfReader(origine)
+            ' The image is read before dst is created: a picture that can't be read leaves no file.
             Dim immagine As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(filigrana)
-            For i As Integer = 1 To reader.NumberOfPages
-                Dim pagina As iTextSharp.text.Rectangle = reader.GetPageSizeWithRotation(i)
-                immagine.SetAbsolutePosition((pagina.Width - immagine.ScaledWidth) / 2, (pagina.Height - immagine.ScaledHeight) / 2)
-                disegna(stamper.GetOverContent(i), immagine, vtra)
-            Next
-            stamper.Close()
-        End Using
-        reader.Close()
+            Using fs As New FileStream(dst, FileMode.Create)
+                Dim stamper As New PdfStamper(reader, fs)
+                For i As Integer = 1 To reader.NumberOfPages
+                    Dim pagina As iTextSharp.text.Rectangle = reader.GetPageSizeWithRotation(i)
+                    immagine.SetAbsolutePosition((pagina.Width - immagine.ScaledWidth) / 2, (pagina.Height - immagine.ScaledHeight) / 2)
+                    disegna(stamper.GetOverContent(i), immagine, vtra)
+                Next
+                stamper.Close()
+            End Using
+            reader.Close()
+            MessageBox.Show(lig(36), lig(46), MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("Error: " & ex.Message, lig(46), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
 
     ''' <summary>

@@ -6,6 +6,8 @@ Public Module Ambiente
     Public ReadOnly Repo As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(Ambiente).Assembly.Location), "..", ".."))
     ''' <summary>A fresh folder each run, so that runs never share files.</summary>
     Public ReadOnly Scratch As String = Path.Combine(Path.GetTempPath(), "suite-tests-" & Guid.NewGuid().ToString("N"))
+    ''' <summary>The log that the stand-ins in stubs/bin write.</summary>
+    Public ReadOnly DESKTOP_LOG As String = If(Environment.GetEnvironmentVariable("DESKTOP_STUB_LOG"), "/tmp/desktop-stubs.log")
 
     ''' <summary>
     ''' Under Mono CurrentUserApplicationData is XDG_CONFIG_HOME/Company/Product/Version of the

@@ -9,6 +9,8 @@ Public Class Dialogs
     Implements IDisposable
 
     Public ReadOnly Messages As New List(Of String)
+    ''' <summary>The pages that each print preview showed.</summary>
+    Public ReadOnly Anteprime As New List(Of Integer)
     Private ReadOnly files As New Queue(Of String)
     Private ReadOnly timer As New Timer()
     Public Answer As DialogResult = DialogResult.OK
@@ -35,7 +37,7 @@ Public Class Dialogs
                 Messages.Add(If(testo IsNot Nothing, CStr(testo.GetValue(f)), f.Text))
                 f.DialogResult = Answer
             ElseIf name = "DialogForm" Then
-                If inCorso OrElse f.DialogResult <> DialogResult.None Then Continue For
+                If inCorso Then Continue For
                 Dim owner = TryCast(f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), FileDialog)
                 If owner Is Nothing Then Continue For
                 If files.Count > 0 Then
@@ -48,8 +50,11 @@ Public Class Dialogs
                     Dim salva = CType(campo_privato(owner, "openSaveButton"), Button)
                     inCorso = True
                     f.BeginInvoke(New Action(Sub()
-                                                 salva.PerformClick()
-                                                 inCorso = False
+                                                 Try
+                                                     salva.PerformClick()
+                                                 Finally
+                                                     inCorso = False
+                                                 End Try
                                              End Sub))
                 Else
                     f.DialogResult = DialogResult.Cancel
@@ -57,6 +62,8 @@ Public Class Dialogs
             ElseIf TypeOf f Is PrintPreviewDialog Then
                 ' Painted (so the preview is made), then closed.
                 f.Refresh()
+                Dim pagine = GetType(PrintPreviewControl).GetField("page_infos", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(CType(f, PrintPreviewDialog).PrintPreviewControl)
+                Anteprime.Add(If(pagine Is Nothing, 0, CType(pagine, Array).Length))
                 f.Close()
             ElseIf Known.Contains(name) Then
                 If InFinestra Is Nothing Then Continue For

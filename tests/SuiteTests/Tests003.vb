@@ -204,15 +204,15 @@ Public Class Tests003
     <Fact>
     Public Sub Supporti_app_start_the_programs_beside_the_editor()
         Dim f = Editor()
-        If File.Exists(Tests004.DESKTOP_LOG) Then File.Delete(Tests004.DESKTOP_LOG)
+        If File.Exists(DESKTOP_LOG) Then File.Delete(DESKTOP_LOG)
         f.CalcolatriceToolStripMenuItem.PerformClick()
         f.TabellaToolStripMenuItem.PerformClick()
         f.VerificaFiscaleToolStripMenuItem.PerformClick()
         For i = 1 To 50
-            If File.Exists(Tests004.DESKTOP_LOG) AndAlso File.ReadAllLines(Tests004.DESKTOP_LOG).Length >= 3 Then Exit For
+            If File.Exists(DESKTOP_LOG) AndAlso File.ReadAllLines(DESKTOP_LOG).Length >= 3 Then Exit For
             Threading.Thread.Sleep(100)
         Next
-        Dim avviati = File.ReadAllText(Tests004.DESKTOP_LOG)
+        Dim avviati = File.ReadAllText(DESKTOP_LOG)
         For Each programma In {"calcolatore.exe", "simple tabel.exe", "verifica fiscale.exe"}
             Assert.Contains("started " & programma, avviati)
         Next

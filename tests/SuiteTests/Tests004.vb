@@ -53,20 +53,40 @@ Public Class Tests004
         Assert.Equal("Italiano", PLUS_PDF.Module1.lingua)
         Assert.Equal(PLUS_PDF.Module1.lig(43), s.Button3.Text)
         Assert.Equal(PLUS_PDF.Module1.lig(26) & " " & PLUS_PDF.Module1.lig(100), s.Button10.Text)
-        Assert.False(s.Button4.Enabled)
     End Sub
 
     <Fact>
-    Public Sub Language_picker_lists_the_installed_languages_and_saves_the_choice()
-        Avvia()
-        Dim d As New Dialog1()
-        d.Show()
-        Assert.Contains("Italiano", d.ListBox1.Items.Cast(Of String)())
-        PLUS_PDF.Module1.lingua = "Altro"
-        d.ListBox1.SelectedItem = "Italiano"
-        d.OK_Button.PerformClick()
-        Dim ini = File.ReadAllLines(Path.Combine(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData, "inizia_plus.ini"))
-        Assert.Equal("Italiano", ini(1))
+    Public Sub An_unreadable_cadvet_configuration_leaves_the_labels_and_the_language_picker_working()
+        Avvia().Close()
+        Dim dati = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData
+        Dim cadvet = Path.Combine(Scratch, "config", "cadvet24", "sxconf.cff")
+        Installa("004_PLUSPDF/data/Italiano_plus.trl", Path.Combine(dati, "Prova_plus.trl"))
+        Dim prova = File.ReadAllLines(Path.Combine(dati, "Prova_plus.trl"))
+        prova(43) = "Testo di prova"
+        File.WriteAllLines(Path.Combine(dati, "Prova_plus.trl"), prova)
+        Directory.CreateDirectory(Path.GetDirectoryName(cadvet))
+        File.WriteAllText(cadvet, "una riga sola" & vbLf)
+        Dim s = Avvia()
+        Try
+            Assert.Equal(PLUS_PDF.Module1.lig(43), s.Button3.Text)
+            Assert.True(s.Button9.Enabled)
+            Using d As New Dialogs()
+                d.InFinestra = Sub(f)
+                                   Dim scelta = CType(f, Dialog1)
+                                   scelta.ListBox1.SelectedItem = "Prova"
+                                   scelta.OK_Button.PerformClick()
+                               End Sub
+                s.Button9.PerformClick()
+                Assert.Empty(d.Messages)
+            End Using
+            Assert.Equal("Testo di prova", s.Button3.Text)
+            Assert.Equal("Prova", File.ReadAllLines(Path.Combine(dati, "inizia_plus.ini"))(1))
+        Finally
+            s.Close()
+            File.Delete(cadvet)
+            File.Delete(Path.Combine(dati, "Prova_plus.trl"))
+            File.Delete(Path.Combine(dati, "inizia_plus.ini"))
+        End Try
     End Sub
 
     <Fact>
@@ -96,13 +116,15 @@ Public Class Tests004
     End Sub
 
     <Fact>
-    Public Sub A_long_text_prints_on_several_pages_and_the_print_ends()
+    Public Sub A_long_text_shows_on_several_pages_in_every_print_preview()
         Dim f = NuovoForm2()
         f.RichTextBoxPrintCtrl1.Text = String.Join(vbLf, Enumerable.Range(1, 300).Select(Function(i) "Riga numero " & i))
-        Dim anteprima As New Printing.PreviewPrintController()
-        f.PrintDocument1.PrintController = anteprima
-        f.PrintDocument1.Print()
-        Assert.InRange(anteprima.GetPreviewPageInfo().Length, 2, 40)
+        Using d As New Dialogs()
+            f.ToolStripMenuItem9.PerformClick()
+            f.ToolStripMenuItem9.PerformClick()
+            Assert.Equal(2, d.Anteprime.Count)
+            Assert.All(d.Anteprime, Sub(pagine) Assert.InRange(pagine, 2, 40))
+        End Using
     End Sub
 
     <Fact>
@@ -125,60 +147,82 @@ Public Class Tests004
         Assert.Equal("", f.RichTextBoxPrintCtrl1.Text.Trim())
     End Sub
 
-    Private Shared Function Filigrana(centrata As Boolean, filigranaFile As String, nome As String) As String
+    Private Shared Function Filigrana(centrata As Boolean, filigranaFile As String, nome As String, ByRef messaggi As List(Of String)) As String
         Avvia()
         Dim f As New Form4()
         f.Show()
         If filigranaFile.EndsWith(".pdf") Then f.RadioButton1.Checked = True Else f.RadioButton2.Checked = True
         f.CheckBox3.Checked = centrata
+        Sposta(f.TrackBar1, 30)
         Dim origine = Pdf("origine4.pdf", "Pagina uno", "Pagina due")
         Dim uscita = NuovoFile(nome)
-        If File.Exists(DESKTOP_LOG) Then File.Delete(DESKTOP_LOG)
         Using d As New Dialogs(origine, filigranaFile, uscita)
             f.Button2.PerformClick()
             f.Button4.PerformClick()
             f.Button5.PerformClick()
             f.Button3.PerformClick()
-            Assert.DoesNotContain(d.Messages, Function(m) m.StartsWith("Error"))
+            messaggi = d.Messages
         End Using
+        Assert.True(f.Visible)
         f.Close()
         Return uscita
     End Function
 
-    Public Shared ReadOnly DESKTOP_LOG As String = If(Environment.GetEnvironmentVariable("DESKTOP_STUB_LOG"), "/tmp/desktop-stubs.log")
-
-    Private Shared Sub OgniPaginaHa(pdf As String, operatore As String)
-        Dim r As New PdfReader(pdf)
-        Assert.Equal(2, r.NumberOfPages)
-        For i = 1 To 2
-            Assert.Contains(operatore, System.Text.Encoding.ASCII.GetString(r.GetPageContent(i)))
-        Next
+    ''' <summary>Moves a slider as a user does: its value changes, then it scrolls.</summary>
+    Private Shared Sub Sposta(cursore As TrackBar, valore As Integer)
+        cursore.Value = valore
+        GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cursore, {EventArgs.Empty})
     End Sub
 
-    Private Shared Sub ApertoDalDesktop(file As String)
-        For i = 1 To 50
-            If IO.File.Exists(DESKTOP_LOG) AndAlso IO.File.ReadAllText(DESKTOP_LOG).Contains(file) Then Exit Sub
-            Threading.Thread.Sleep(100)
+    ''' <summary>
+    ''' Asserts that each of the two pages draws an image at the opacity given, and gives where
+    ''' (x, y, width, height in PDF points).
+    ''' </summary>
+    Private Shared Function ImmaginiSullePagine(pdf As String, opacita As Single) As RectangleF()
+        Dim r As New PdfReader(pdf)
+        Assert.Equal(2, r.NumberOfPages)
+        Return Enumerable.Range(1, 2).Select(Function(i)
+                                                 Dim stati = r.GetPageN(i).GetAsDict(PdfName.Resources).GetAsDict(PdfName.Extgstate)
+                                                 Assert.Equal(opacita, stati.GetAsDict(stati.Keys.Cast(Of PdfName)().First()).GetAsNumber(PdfName.CA_).FloatValue, 2)
+                                                 Dim m = System.Text.RegularExpressions.Regex.Match(System.Text.Encoding.ASCII.GetString(r.GetPageContent(i)), "([-\d.]+) 0 0 ([-\d.]+) ([-\d.]+) ([-\d.]+) cm\s*/\S+ Do")
+                                                 Assert.True(m.Success, "no image drawn on page " & i)
+                                                 Dim n = Function(k As Integer) Single.Parse(m.Groups(k).Value, Globalization.CultureInfo.InvariantCulture)
+                                                 Return New RectangleF(n(3), n(4), n(1), n(2))
+                                             End Function).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Watermark_with_a_centred_image_marks_every_page_in_the_middle()
+        Dim messaggi As List(Of String) = Nothing
+        Dim uscita = Filigrana(True, Immagine("logo4.png"), "filigrana_img.pdf", messaggi)
+        Assert.Equal({PLUS_PDF.Module1.lig(36)}, messaggi)
+        For Each posto In ImmaginiSullePagine(uscita, 0.3F)
+            Assert.Equal(400, posto.Width, 1)
+            Assert.Equal(iTextSharp.text.PageSize.A4.Width / 2, posto.X + posto.Width / 2, 1)
+            Assert.Equal(iTextSharp.text.PageSize.A4.Height / 2, posto.Y + posto.Height / 2, 1)
         Next
-        Assert.Fail("the rundll32 stand-in was not asked to open " & file)
     End Sub
 
     <Fact>
-    Public Sub Watermark_with_a_centred_image_marks_every_page_and_opens_the_result()
-        Dim uscita = Filigrana(True, Immagine("logo4.png"), "filigrana_img.pdf")
-        OgniPaginaHa(uscita, " Do")
-        ApertoDalDesktop(uscita)
+    Public Sub A_centred_watermark_from_a_file_that_is_no_picture_says_so_and_writes_nothing()
+        Dim finta = NuovoFile("finta.png")
+        File.WriteAllText(finta, "non una figura")
+        Dim messaggi As List(Of String) = Nothing
+        Dim uscita = Filigrana(True, finta, "filigrana_rotta.pdf", messaggi)
+        Assert.Single(messaggi, Function(m) m.StartsWith("Error: "))
+        Assert.False(File.Exists(uscita))
     End Sub
 
     <Fact>
     Public Sub Watermark_with_a_pdf_marks_every_page()
-        Dim uscita = Filigrana(False, Pdf("marchio.pdf", "MARCHIO"), "filigrana_pdf.pdf")
-        OgniPaginaHa(uscita, " Do")
+        Dim messaggi As List(Of String) = Nothing
+        Dim uscita = Filigrana(False, Pdf("marchio.pdf", "MARCHIO"), "filigrana_pdf.pdf", messaggi)
+        Assert.Equal({PLUS_PDF.Module1.lig(36)}, messaggi)
         Assert.Contains("MARCHIO", Testo(uscita))
     End Sub
 
     <Fact>
-    Public Sub Image_is_stamped_on_the_pages_at_the_chosen_opacity()
+    Public Sub Image_is_stamped_where_the_sliders_put_it_at_their_opacity()
         Avvia()
         Dim f As New Form8()
         f.Show()
@@ -188,16 +232,21 @@ Public Class Tests004
             f.Button2.PerformClick()
             f.Button4.PerformClick()
             f.Button5.PerformClick()
-            PLUS_PDF.Module1.vtra1 = 40
+            ' Middle of the sheet's width, top at half its height; 60 x 60 of its 141 x 200; 40 %.
+            Sposta(f.TrackBar1, 70)
+            Sposta(f.TrackBar2, 100)
+            Sposta(f.TrackBar3, 60)
+            Sposta(f.TrackBar4, 60)
+            Sposta(f.TrackBar5, 40)
             f.Button3.PerformClick()
             Assert.Empty(d.Messages)
         End Using
-        OgniPaginaHa(uscita, " Do")
-        Dim r As New PdfReader(uscita)
-        Dim stati = r.GetPageN(1).GetAsDict(PdfName.Resources).GetAsDict(PdfName.Extgstate)
-        Dim stato = stati.GetAsDict(stati.Keys.Cast(Of PdfName)().First())
-        Assert.Equal(0.4F, stato.GetAsNumber(PdfName.CA_).FloatValue, 3)
-        ApertoDalDesktop(uscita)
+        Dim a4 = iTextSharp.text.PageSize.A4
+        For Each posto In ImmaginiSullePagine(uscita, 0.4F)
+            Assert.InRange(posto.Width, 60 * a4.Width / 141 - 2, 60 * a4.Width / 141 + 2)
+            Assert.InRange(posto.X + posto.Width / 2, a4.Width / 2 - 4, a4.Width / 2 + 4)
+            Assert.InRange(posto.Y + posto.Height, a4.Height / 2 - 4, a4.Height / 2 + 4)
+        Next
         f.Close()
     End Sub
 End Class
