@@ -436,6 +436,8 @@ Partial Public Class Form1
         File.WriteAllText(fil, textoAggiornato)
     End Sub
     Private Sub CambiaStileTesto(ByVal stileTarget As FontStyle)
+        ' Selecting again makes Mono's SelectionFont read the selected text, not the text before it.
+        AdvancedRichTextBoxn1.Select(AdvancedRichTextBoxn1.SelectionStart, AdvancedRichTextBoxn1.SelectionLength)
         ' SelectionFont is Nothing when the selection mixes fonts, and the button then does
         ' nothing.
         If AdvancedRichTextBoxn1.SelectionFont IsNot Nothing Then

@@ -304,14 +304,14 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Margins are applied on Click, so a value typed into the box takes effect only when the
-    ''' control is clicked.
+    ''' Margins are applied on Click and on ValueChanged (Mono raises no Click when a value is
+    ''' typed or spun).
     ''' </summary>
-    Private Sub numMargineSinistro_click(sender As Object, e As EventArgs) Handles numMargineSinistro.Click
+    Private Sub numMargineSinistro_click(sender As Object, e As EventArgs) Handles numMargineSinistro.Click, numMargineSinistro.ValueChanged
         rig()
     End Sub
 
-    Private Sub numMargineDestro_click(sender As Object, e As EventArgs) Handles numMargineDestro.Click
+    Private Sub numMargineDestro_click(sender As Object, e As EventArgs) Handles numMargineDestro.Click, numMargineDestro.ValueChanged
         rig()
     End Sub
     Private Sub rig()
@@ -356,11 +356,11 @@ Partial Public Class Form1
                             "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
-    Private Sub numMargineSuperiore_click(sender As Object, e As EventArgs) Handles numMargineSuperiore.Click
+    Private Sub numMargineSuperiore_click(sender As Object, e As EventArgs) Handles numMargineSuperiore.Click, numMargineSuperiore.ValueChanged
         rig()
     End Sub
 
-    Private Sub numMargineInferiore_click(sender As Object, e As EventArgs) Handles numMargineInferiore.Click
+    Private Sub numMargineInferiore_click(sender As Object, e As EventArgs) Handles numMargineInferiore.Click, numMargineInferiore.ValueChanged
         rig()
     End Sub
 
@@ -604,15 +604,15 @@ Partial Public Class Form1
     Private Sub SingolaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SingolaToolStripMenuItem.Click
         ' SendKeys sends to whichever control has focus. Ctrl+1, Ctrl+5 and Ctrl+2 are the rich
         ' edit shortcuts for single, 1.5 and double line spacing.
-        SendKeys.Send("^{1}")
+        SendKeys.Send("^1")
     End Sub
 
     Private Sub Dimensione15ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Dimensione15ToolStripMenuItem.Click
-        SendKeys.Send("^{5}")
+        SendKeys.Send("^5")
     End Sub
 
     Private Sub DoppiaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DoppiaToolStripMenuItem.Click
-        SendKeys.Send("^{2}")
+        SendKeys.Send("^2")
     End Sub
 
     Private Sub BloccaSbloccaDocumentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BloccaSbloccaDocumentoToolStripMenuItem.Click

@@ -716,6 +716,7 @@ Partial Class Form1
         Me.txtCerca.Font = New System.Drawing.Font("Segoe UI", 9.0!)
         Me.txtCerca.Name = "txtCerca"
         Me.txtCerca.Size = New System.Drawing.Size(100, 31)
+        Me.txtCerca.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         '
         'ToolStripSeparator13
         '
@@ -735,6 +736,7 @@ Partial Class Form1
         Me.txtSostituisci.Font = New System.Drawing.Font("Segoe UI", 9.0!)
         Me.txtSostituisci.Name = "txtSostituisci"
         Me.txtSostituisci.Size = New System.Drawing.Size(100, 31)
+        Me.txtSostituisci.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         '
         'ToolStripSeparator12
         '

@@ -63,9 +63,12 @@ Namespace Spire.Doc
         End Function
 
         Private Sub Aggiungi(ByVal parte As String, ByVal carattere As Font)
-            testo.Select(testo.TextLength, 0)
-            testo.SelectionFont = carattere
+            ' The text goes in first: Mono's RichTextBox drops a font set on an empty selection.
+            Dim inizio As Integer = testo.TextLength
+            testo.Select(inizio, 0)
             testo.SelectedText = parte
+            testo.Select(inizio, testo.TextLength - inizio)
+            testo.SelectionFont = carattere
         End Sub
 
         Public Sub SaveToFile(ByVal fileName As String, ByVal fileFormat As FileFormat)

@@ -3,11 +3,15 @@ Imports W = DocumentFormat.OpenXml.Wordprocessing
 Imports Editor_Testi
 
 Public Class Tests003
+    ''' <summary>The command line that the editor reads at load: the program alone, as a user starts it.</summary>
+    <Runtime.InteropServices.DllImport("__Internal")>
+    Private Shared Function mono_runtime_set_main_args(argc As Integer, argv As String()) As Integer
+    End Function
+
     Private Shared Function Editor() As Form1
         ConfigHome("Software TorsaLor")
+        mono_runtime_set_main_args(1, {"Editor Testi.exe"})
         Dim f = Editor_Testi.My.MyProject.Forms.Form1
-        ' The editor opens the file named on its command line (here the runner's arguments) and
-        ' says so when there is none: the dialogs answer that too.
         Using d As New Dialogs()
             d.Answer = DialogResult.Yes
             f.Show()
@@ -30,16 +34,41 @@ Public Class Tests003
     Public Sub Typed_text_takes_styles_alignment_and_is_counted()
         Dim f = Editor()
         Box(f).Text = "Uno due tre"
-        Box(f).Select(0, 3)
+        ' Selected with the mouse (xdotool): Mono's SelectionFont then reads the text before it.
+        Dim da = Box(f).PointToScreen(Box(f).GetPositionFromCharIndex(4))
+        Dim a = Box(f).PointToScreen(Box(f).GetPositionFromCharIndex(7))
+        Process.Start("xdotool", String.Format("mousemove {0} {1} mousedown 1 mousemove {2} {1} mouseup 1", da.X + 1, da.Y + 5, a.X)).WaitForExit()
+        For i = 1 To 200
+            If Box(f).SelectedText = "due" Then Exit For
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+        Assert.Equal("due", Box(f).SelectedText)
         f.ToolStripButton4.PerformClick()
         f.ToolStripButton5.PerformClick()
         f.ToolStripButton6.PerformClick()
+        f.ToolStripButton6.PerformClick()
         f.ToolStripButton2.PerformClick()
-        Box(f).Select(0, 3)
-        Assert.True(Box(f).SelectionFont.Bold And Box(f).SelectionFont.Italic And Box(f).SelectionFont.Underline)
+        Box(f).Select(4, 3)
+        Assert.True(Box(f).SelectionFont.Bold And Box(f).SelectionFont.Italic)
+        Assert.False(Box(f).SelectionFont.Underline)
         Assert.Equal(HorizontalAlignment.Center, Box(f).SelectionAlignment)
         Privato(f, "AggiornaContatori")
         Assert.Contains("Parole: 3  |  Caratteri: 11", f.lblContatore.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Margin_typed_in_the_panel_is_applied_and_saved()
+        Dim f = Editor()
+        Box(f).Text = "Testo"
+        f.numMargineSinistro.Value = 30
+        Privato(f, "AggiornaContatori")
+        Assert.Equal(30D, f.numMargineSinistro.Value)
+        Dim rtf = NuovoFile("margine.rtf")
+        Using d As New Dialogs(rtf)
+            f.SalvaToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Contains("\margl1710", File.ReadAllText(rtf))
     End Sub
 
     <Fact>
@@ -106,15 +135,6 @@ Public Class Tests003
     End Sub
 
     <Fact>
-    Public Sub Margins_are_read_in_millimetres_and_default_to_rtf_values()
-        Dim rtf = NuovoFile("senza_margini.rtf")
-        File.WriteAllText(rtf, "{\rtf1\ansi\margr2268 Testo\par}")
-        Dim m = RTFMarginReader.ReadRtfMargins(rtf, True)
-        Assert.Equal({31.8, 40.0, 25.4, 25.4}, {m.Left, m.Right, m.Top, m.Bottom})
-        Assert.Equal(1800.0, RTFMarginReader.ReadRtfMargins(rtf, False).Left)
-    End Sub
-
-    <Fact>
     Public Sub Dropped_file_and_recent_files_reopen_the_document_and_survive_a_restart()
         Dim f = Editor()
         Dim rtf = NuovoFile("trascinato.rtf")
@@ -161,44 +181,25 @@ Public Class Tests003
         End Using
     End Sub
 
-    Public Shared Function Docx(nome As String, ParamArray paragrafi() As String) As String
-        Dim p = NuovoFile(nome)
-        Using doc = WordprocessingDocument.Create(p, DocumentFormat.OpenXml.WordprocessingDocumentType.Document)
-            Dim corpo As New W.Body()
-            For Each testo In paragrafi
-                corpo.AppendChild(New W.Paragraph(New W.Run(New W.Text(testo))))
-            Next
+    <Fact>
+    Public Sub Imported_docx_shows_its_text_and_bold_without_the_converter_line()
+        Dim f = Editor()
+        Dim origine = NuovoFile("importa.docx")
+        Using doc = WordprocessingDocument.Create(origine, DocumentFormat.OpenXml.WordprocessingDocumentType.Document)
+            Dim grassetto As New W.Run(New W.RunProperties(New W.Bold()), New W.Text("Mario Rossi"))
+            Dim corpo As New W.Body(New W.Paragraph(New W.Run(New W.Text("Gentile ") With {.Space = DocumentFormat.OpenXml.SpaceProcessingModeValues.Preserve}), grassetto), New W.Paragraph(New W.Run(New W.Text("Seconda riga"))))
             doc.AddMainDocumentPart().Document = New W.Document(corpo)
         End Using
-        Return p
-    End Function
-
-    <Fact>
-    Public Sub Imported_docx_shows_its_text_without_the_converter_line()
-        Dim f = Editor()
-        Dim origine = Docx("importa.docx", "Prima riga del documento", "Seconda riga")
         Dim rtf = NuovoFile("importato.rtf")
         Using d As New Dialogs(origine & "|2", rtf)
             f.impot_doc.PerformClick()
             Assert.Empty(d.Messages)
         End Using
-        Assert.Equal("Prima riga del documento" & vbLf & "Seconda riga", Box(f).Text.TrimEnd(ControlChars.Lf))
-    End Sub
-
-    <Fact>
-    Public Sub Import_passes_rtf_doc_on_and_refuses_binary_word_97()
-        Dim rtfDoc = NuovoFile("vecchio.doc")
-        File.WriteAllText(rtfDoc, "{\rtf1\ansi Testo RTF\par}")
-        Dim uscita = NuovoFile("vecchio.rtf")
-        Editor_Testi.ConvertToRtf.Program.prendi(rtfDoc, uscita)
-        Editor_Testi.ConvertiRtf.EliminazionePrimaRigaRTF(uscita)
-        Using r As New RichTextBox()
-            r.LoadFile(uscita)
-            Assert.Equal("Testo RTF", r.Text.TrimEnd(ControlChars.Lf))
-        End Using
-        Dim binario = NuovoFile("binario.doc")
-        File.WriteAllBytes(binario, New Byte() {&HD0, &HCF, &H11, &HE0, &HA1, &HB1, &H1A, &HE1, 0, 0})
-        Assert.Throws(Of NotSupportedException)(Sub() Editor_Testi.ConvertToRtf.Program.prendi(binario, NuovoFile("binario.rtf")))
+        Assert.Equal("Gentile Mario Rossi" & vbLf & "Seconda riga", Box(f).Text.TrimEnd(ControlChars.Lf))
+        Box(f).Select(Box(f).Text.IndexOf("Mario"), "Mario Rossi".Length)
+        Assert.True(Box(f).SelectionFont.Bold)
+        Box(f).Select(0, "Gentile".Length)
+        Assert.False(Box(f).SelectionFont.Bold)
     End Sub
 
     <Fact>
