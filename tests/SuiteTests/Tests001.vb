@@ -57,7 +57,8 @@ Public Class Tests001
         Assert.Equal(img, Module1.n_immagine)
         Assert.NotNull(f.PictureBox1.Image)
         Dim salvata = NuovoFile("salvata.jpeg")
-        Using d As New Dialogs(salvata & "|2")
+        f.SaveFileDialog1.FilterIndex = 2
+        Using d As New Dialogs(salvata)
             f.Button2.PerformClick()
         End Using
         Dim testa = File.ReadAllBytes(salvata).Take(3).ToArray()
@@ -73,12 +74,13 @@ Public Class Tests001
         ApriImmagine(f)
         Dim prima = NuovoFile("prima.png")
         Dim girata = NuovoFile("girata.png")
-        Using d As New Dialogs(prima & "|3")
+        f.SaveFileDialog1.FilterIndex = 3
+        Using d As New Dialogs(prima)
             f.Button2.PerformClick()
         End Using
         f.Button12.PerformClick()
         f.Button11.PerformClick()
-        Using d As New Dialogs(girata & "|3")
+        Using d As New Dialogs(girata)
             f.Button2.PerformClick()
         End Using
         Using b As New Bitmap(girata)
