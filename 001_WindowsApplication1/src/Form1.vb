@@ -872,21 +872,23 @@ Public Class Form1
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         ' Rotate180FlipX equals a vertical flip. Both images are flipped to stay in step, but the
-        ' next format_immagine reloads them from files and drops the flip. Clones are flipped:
-        ' libgdiplus ignores RotateFlip on a bitmap that was already drawn.
-        Dim ori As Image = im_ori.Image.Clone(), vista As Image = PictureBox1.Image.Clone()
-        ori.RotateFlip(RotateFlipType.Rotate180FlipX)
-        vista.RotateFlip(RotateFlipType.Rotate180FlipX)
-        im_ori.Image = ori
-        PictureBox1.Image = vista
-        PictureBox1.Refresh()
+        ' next format_immagine reloads them from files and drops the flip.
+        capovolgi(RotateFlipType.Rotate180FlipX)
     End Sub
 
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         ' This is a horizontal mirror; as with Button11, a later render drops it.
+        capovolgi(RotateFlipType.RotateNoneFlipX)
+    End Sub
+
+    ''' <summary>
+    ''' Flips im_ori and the preview alike. Clones are flipped: libgdiplus ignores RotateFlip on a
+    ''' bitmap that was already drawn.
+    ''' </summary>
+    Private Sub capovolgi(ByVal verso As RotateFlipType)
         Dim ori As Image = im_ori.Image.Clone(), vista As Image = PictureBox1.Image.Clone()
-        ori.RotateFlip(RotateFlipType.RotateNoneFlipX)
-        vista.RotateFlip(RotateFlipType.RotateNoneFlipX)
+        ori.RotateFlip(verso)
+        vista.RotateFlip(verso)
         im_ori.Image = ori
         PictureBox1.Image = vista
         PictureBox1.Refresh()

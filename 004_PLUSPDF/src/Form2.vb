@@ -689,7 +689,7 @@ Public Class Form2
             ' combo box. BeginPrint resets the position for every preview.
             PrintDocument1.PrinterSettings.PrinterName = ToolStripComboBox1.Text
             ' Mono's preview keeps its controller on the document; a new preview needs the standard one.
-            PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController()
+            PrintDocument1.PrintController = New StandardPrintController()
             stampaAnteprima.ShowDialog(Me)
         Catch ex As Exception
             MessageBox.Show(lig(96), lig(43), MessageBoxButtons.OK, MessageBoxIcon.Error)
