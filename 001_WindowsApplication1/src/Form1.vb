@@ -166,9 +166,8 @@ Public Class Form1
             larg.Text = lig(9) & Str(xxx * sca)
             ' mm
             Alte.Text = lig(10) & Str(yyy * sca)
-            ' This shows margi × 10, whereas reg_scal shows TrackBar2.Value × 10. A value of 4
-            ' gives margi 3, so this label reads 30 and reg_scal's reads 40.
-            l_scala.Text = lig(32) & ": " & Str(margi * 10)
+            ' The same value as reg_scal shows: TrackBar2.Value × 10.
+            l_scala.Text = lig(32) & ": " & Str(TrackBar2.Value * 10)
             centra()
             LockWindowUpdate(0)
 
@@ -329,8 +328,11 @@ Public Class Form1
             If WidthAttuale > HeightAttuale Then ruo = 1 Else ruo = 0
             ' Setting Checked raises CheckedChanged only when the value changes. That handler sets
             ' ruo again and calls rege(), which recomputes xxx and yyy and ends with
-            ' LockWindowUpdate(0). Wpag and Hpag keep the values read above.
+            ' LockWindowUpdate(0).
             If ruo = 0 Then CheckBox2.Checked = False Else CheckBox2.Checked = True
+            ' The page may have turned just above, so its size is read again.
+            Wpag = xxx * 37.578
+            Hpag = yyy * 37.578
 
             Dim Rapporto_x As Double = Wpag / WidthAttuale
             Dim Rapporto_y As Double = Hpag / HeightAttuale
@@ -351,10 +353,10 @@ Public Class Form1
                     Dim_x = Rapporto_y * WidthAttuale
                 End If
             End If
-            ' Centres a box of Dim_x/margi by Dim_y/margi on the page. Example: Wpag 394, Dim_x
-            ' 300 and margi 2 give Posiz_x = (394 − 150) / 2 = 122.
-            Posiz_y = (Hpag - (Dim_y / margi)) / 2
-            Posiz_x = (Wpag - (Dim_x / margi)) / 2
+            ' Centres a box of Dim_x/margi by Dim_y/margi on the canvas. Example: Dim_x 300 and
+            ' margi 2 give Posiz_x = (300 − 150) / 2 = 75.
+            Posiz_y = (Dim_y - (Dim_y / margi)) / 2
+            Posiz_x = (Dim_x - (Dim_x / margi)) / 2
             ' A zero Dim_x or Dim_y makes the Bitmap constructor throw. The Catch then only
             ' unlocks the window, and no file is written.
             Dim Canvas As New Drawing.Bitmap(Dim_x, Dim_y)
@@ -379,6 +381,8 @@ Public Class Form1
             Canvas.Save(PathDestinazioneIMmagineNuova, Drawing.Imaging.ImageFormat.Png)
             Gfx.Dispose()
             Canvas.Dispose()
+            BMPOriginale.Dispose()
+            immagineMarchio.Dispose()
             LockWindowUpdate(0)
         Catch ex As System.Exception
             LockWindowUpdate(0)
@@ -397,7 +401,10 @@ Public Class Form1
     Private Sub format_immagine()
         Try
 
-            im_ori.Image = System.Drawing.Image.FromFile(n_immagine)
+            ' The pictures of the previous render are released once the new ones are shown.
+            Dim vecchie() As Image = {im_ori.Image, PictureBox1.Image}
+            ' Read from memory, so the source file stays free (a paste saves over it again).
+            im_ori.Image = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(n_immagine)))
             ' Mono does not resize a hidden AutoSize PictureBox; resc and manda read its size.
             im_ori.Size = im_ori.Image.Size
             ' Each render gets a new name because Image.FromFile keeps its file open while
@@ -406,6 +413,9 @@ Public Class Form1
             dtemp = datamio & estra & Str(numero) & ".bmp"
             pp(n_immagine, dtemp)
             Me.PictureBox1.Image = System.Drawing.Image.FromFile(dtemp)
+            For Each vecchia In vecchie
+                If vecchia IsNot Nothing Then vecchia.Dispose()
+            Next
             numero = numero + 1
             acce(True)
         Catch ex As System.Exception
@@ -855,7 +865,7 @@ Public Class Form1
         ' directly.
         If n_sca > 2 Then
             Dim yyy As Microsoft.VisualBasic.MsgBoxResult
-            yyy = MsgBox(lig(35) & Chr(10) & lig(36) & Chr(10) & lig(37) + Chr(0) & lig(38), MsgBoxStyle.YesNo)
+            yyy = MsgBox(lig(35) & Chr(10) & lig(36) & Chr(10) & lig(37) + Chr(10) & lig(38), MsgBoxStyle.YesNo)
             If yyy = MsgBoxResult.Yes Then
             Else
                 Exit Sub

@@ -83,7 +83,7 @@ Module Module1
 
             End If
         Catch ex As Exception
-
+            FileClose(1)
         End Try
        
     End Sub

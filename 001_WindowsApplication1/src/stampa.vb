@@ -40,7 +40,9 @@ Public Class stampa
     ''' </summary>
     Private Sub documento_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles documento.PrintPage
         Dim img As Bitmap = rescale.resc(e.MarginBounds.Width, e.MarginBounds.Height)
-        ' PictureBox1 is hidden and here only holds the rescaled image for each page.
+        ' PictureBox1 is hidden and here only holds the rescaled image for each page; the previous
+        ' page's image is released.
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = img
         'Create a variable to simplify code
         Dim pbImg As Image = PictureBox1.Image

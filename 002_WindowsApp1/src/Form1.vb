@@ -193,7 +193,7 @@ Public Class Form1
                         .EnableMaterials = True,
                         .FlipCoordinateSystem = True,
                         .NormalizeNormal = False,
-                        .Scale = 0.0
+                        .Scale = 1.0
                     }
 
                     ' The path is built from the source name, so C:\m\car.obj adds C:\m\car.mtl. A

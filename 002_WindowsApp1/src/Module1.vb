@@ -93,7 +93,7 @@ Module Module1
             ' unchanged.
             For Each rtnode As Aspose.ThreeD.Node In scense.RootNode.ChildNodes
                 For Each mate As Aspose.ThreeD.Shading.Material In rtnode.Materials
-                    mate.SetProperty("DoubleSlided", True)
+                    mate.SetProperty("doubleSided", True)
                 Next
             Next
             ' GetTempPath ends with a backslash, so plain concatenation yields a valid path.

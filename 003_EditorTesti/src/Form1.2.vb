@@ -175,8 +175,9 @@ Partial Public Class Form1
         Dim sinistro As Integer = CInt(impostazioniPagina.Margins.Left * 0.96)
         Dim destro As Integer = CInt(impostazioniPagina.Margins.Right * 0.96)
         ' SelectionIndent only affects selected paragraphs, so the whole text is selected first.
-        ' The selection is then collapsed, so the caret returns to position 0 on every layout
-        ' refresh.
+        ' The user's selection is put back afterwards.
+        Dim inizio As Integer = AdvancedRichTextBoxn1.SelectionStart
+        Dim lunghezza As Integer = AdvancedRichTextBoxn1.SelectionLength
         AdvancedRichTextBoxn1.SelectAll()
         AdvancedRichTextBoxn1.SelectionIndent = sinistro
         AdvancedRichTextBoxn1.SelectionRightIndent = destro
@@ -184,8 +185,7 @@ Partial Public Class Form1
         ' right margin short of the edge.
         AdvancedRichTextBoxn1.RightMargin = AdvancedRichTextBoxn1.Width - destro
 
-        AdvancedRichTextBoxn1.SelectionLength = 0
-        AdvancedRichTextBoxn1.SelectionStart = 0
+        AdvancedRichTextBoxn1.Select(inizio, lunghezza)
     End Sub
 
     Private Sub BtnCambiaOrientamento_Click(sender As Object, e As EventArgs) Handles BtnCambiaOrientamento.Click
@@ -193,8 +193,8 @@ Partial Public Class Form1
         'PrintDocument1 è il tuo oggetto PrintDocument
         Dim scap As Boolean = PrintDocument1.DefaultPageSettings.Landscape
 
-        ' The box sizes set here are what SalvaRtfConFormato uses to choose the orientation it
-        ' writes.
+        ' The Landscape setting made here is what SalvaRtfConFormato uses to choose the
+        ' orientation it writes.
         If scap Then
             PrintDocument1.DefaultPageSettings.Landscape = False
             AdvancedRichTextBoxn1.Width = 800
@@ -253,16 +253,19 @@ Partial Public Class Form1
             pageBounds.Top = 0
             pageBounds.Left = 0
             ' Struttura della FORMATRANGE
-            pageBounds.Bottom = CInt(impostazioniPagina.PaperSize.Height * 14.4)
-            pageBounds.Right = CInt(impostazioniPagina.PaperSize.Width * 14.4)
+            ' PaperSize keeps its portrait sides; in landscape the sheet is turned, as when printing.
+            Dim larghezzaFoglio As Integer = If(impostazioniPagina.Landscape, impostazioniPagina.PaperSize.Height, impostazioniPagina.PaperSize.Width)
+            Dim altezzaFoglio As Integer = If(impostazioniPagina.Landscape, impostazioniPagina.PaperSize.Width, impostazioniPagina.PaperSize.Height)
+            pageBounds.Bottom = CInt(altezzaFoglio * 14.4)
+            pageBounds.Right = CInt(larghezzaFoglio * 14.4)
 
             ' The text rectangle is the page minus the margins, in the same twips; a left margin
             ' of 59 gives Left = 850 (59 × 14.4 = 849.6).
             Dim marginBounds As New RECT()
             marginBounds.Top = CInt(impostazioniPagina.Margins.Top * 14.4)
             marginBounds.Left = CInt(impostazioniPagina.Margins.Left * 14.4)
-            marginBounds.Bottom = CInt((impostazioniPagina.PaperSize.Height - impostazioniPagina.Margins.Bottom) * 14.4)
-            marginBounds.Right = CInt((impostazioniPagina.PaperSize.Width - impostazioniPagina.Margins.Right) * 14.4)
+            marginBounds.Bottom = CInt((altezzaFoglio - impostazioniPagina.Margins.Bottom) * 14.4)
+            marginBounds.Right = CInt((larghezzaFoglio - impostazioniPagina.Margins.Right) * 14.4)
 
             ' Imposta le strutture di formattazione
             Dim fr As New FORMATRANGE()
@@ -408,16 +411,18 @@ Partial Public Class Form1
         End Select
         Dim windowsWidth As Integer = largh
         Dim windowsHeight As Integer = alt
+        Dim orizzontale As String = ""
 
 
-        ' Orientation comes from the shape of the text box, which BtnCambiaOrientamento_Click sets
-        ' to 800 × 1100 or 1100 × 800. PrintDocument1's Landscape setting is not consulted.
-        If rtb.Width < rtb.Height Then ' Verticale
+        ' Orientation comes from PrintDocument1's Landscape setting; the layout changes the text
+        ' box's height with the window, so its shape can't tell.
+        If Not PrintDocument1.DefaultPageSettings.Landscape Then ' Verticale
             windowsWidth = largh
             windowsHeight = alt
         Else ' Orizzontale
             windowsWidth = alt
             windowsHeight = largh
+            orizzontale = "\lndscpsxn"
         End If
 
         ' Crea la stringa di formattazione per margini e dimensioni
@@ -426,7 +431,7 @@ Partial Public Class Form1
 
         ' margini starts with "margl" without a backslash because formatoRtf ends with one. The
         ' factor 57 turns millimetres into twips (about 56.7 per mm), so 15 mm becomes \margl855.
-        formatoRtf = String.Format("\paperw{0}\paperh{1}\lndscpsxn\", windowsWidth, windowsHeight) + margini
+        formatoRtf = String.Format("\paperw{0}\paperh{1}{2}\", windowsWidth, windowsHeight, orizzontale) + margini
 
         ' Inserisce paperw e paperh subito dopo {\rtf1 per rispettare la struttura del comando 
         Dim testo As String = rtb.Rtf

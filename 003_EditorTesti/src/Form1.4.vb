@@ -126,7 +126,7 @@ Partial Public Class Form1
             Dim paperhMatch As Match = System.Text.RegularExpressions.Regex.Match(rtfContent, "\\paperh(\d+)")
             ' This flag only affects the info text and the format name. The editor layout uses
             ' width > height instead.
-            Dim isLandscape As Boolean = rtfContent.Contains("\lndscpsxn") ' Controllo orientamento
+            Dim isLandscape As Boolean = rtfContent.Contains("\lndscpsxn") OrElse rtfContent.Contains("\landscape") ' Controllo orientamento
 
             ' Calcola dimensioni della pagina in twips
             Dim paperWidth As Integer = 11906 ' Formato A4 verticale come default
@@ -162,7 +162,7 @@ Partial Public Class Form1
 
             ' Determina orientamento
             Dim orie As String = If(isLandscape, "Orizzontale (Landscape)", "Verticale (Portrait)")
-            ' This passes the \lndscpsxn flag, not width > height. A4 portrait numbers with the
+            ' This passes the landscape keyword, not width > height. A4 portrait numbers with the
             ' flag set become 29.7 x 21 after the swap, and that pair matches nothing.
             Dim formatoNome As String = RilevaFormatoCarta(larghezzaCM, altezzaCM, isLandscape)
 

@@ -291,16 +291,19 @@ Public Class Form3
 
             ' Hundredths of an inch to twips (1440 per inch): 100 × 14.4 = 1440. An 827-wide sheet
             ' gives 11909 twips after rounding into the Integer field.
-            pagina.Bottom = impostazioniPagina.PaperSize.Height * 14.4
-            pagina.Right = impostazioniPagina.PaperSize.Width * 14.4
+            ' PaperSize keeps its portrait sides; in landscape the sheet is turned, as in PrintPage.
+            Dim larghezzaFoglio As Integer = If(impostazioniPagina.Landscape, impostazioniPagina.PaperSize.Height, impostazioniPagina.PaperSize.Width)
+            Dim altezzaFoglio As Integer = If(impostazioniPagina.Landscape, impostazioniPagina.PaperSize.Width, impostazioniPagina.PaperSize.Height)
+            pagina.Bottom = altezzaFoglio * 14.4
+            pagina.Right = larghezzaFoglio * 14.4
 
             ' The text area is the sheet minus the margins, in twips, and must match what
             ' PrintPage uses or the page count and the preview will disagree.
             Dim confinit As RECT   ' (confinit = margini al netto del testo di intestazione)
             confinit.Top = impostazioniPagina.Margins.Top * 14.4
             confinit.Left = impostazioniPagina.Margins.Left * 14.4
-            confinit.Bottom = (impostazioniPagina.PaperSize.Height - impostazioniPagina.Margins.Bottom) * 14.4
-            confinit.Right = (impostazioniPagina.PaperSize.Width - impostazioniPagina.Margins.Right) * 14.4
+            confinit.Bottom = (altezzaFoglio - impostazioniPagina.Margins.Bottom) * 14.4
+            confinit.Right = (larghezzaFoglio - impostazioniPagina.Margins.Right) * 14.4
 
             Dim fr As FORMATRANGE
             fr.hdc = hdc
@@ -728,6 +731,7 @@ Public Class Form3
 
             ' 3. Aggiorna l'anteprima di stampa (il componente PrintPreviewControl)
             AggiornaAnteprimaStampa()
+            AggiornaContatori()
         End If
     End Sub
 

@@ -305,13 +305,16 @@ Public Class Form2
                 Dim utf8str As String = ""
                 ' PdfReader page numbers start at 1. Page texts are joined with no separator
                 ' between them.
-                For page = 1 To reader.NumberOfPages
-                    Dim contents As String = iTextSharp.text.pdf.parser.PdfTextExtractor.GetTextFromPage(reader, page)
-                    utf8str += contents
-                Next
+                Try
+                    For page = 1 To reader.NumberOfPages
+                        Dim contents As String = iTextSharp.text.pdf.parser.PdfTextExtractor.GetTextFromPage(reader, page)
+                        utf8str += contents
+                    Next
+                Finally
+                    reader.Close()
+                End Try
 
                 RichTextBoxPrintCtrl1.Text = utf8str
-                reader.Close()
                 acce(True)
             Else
                 MessageBox.Show(lig(35))
@@ -417,10 +420,9 @@ Public Class Form2
 
     Private Sub FontToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FontToolStripMenuItem.Click
         Try
-            FontDialog1.ShowDialog()
+            ' Cancel leaves the selection as it is.
+            If FontDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim f = FontDialog1.Font
-            ' Whatever FontDialog1.Font holds when the dialog closes is applied, also after
-            ' Cancel.
             RichTextBoxPrintCtrl1.SelectionFont = f
             ' Dropping the selection makes the next timer tick disable the font and alignment
             ' buttons again.
@@ -434,10 +436,9 @@ Public Class Form2
 
     Private Sub ColorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorToolStripMenuItem.Click
         Try
-            ColorDialog1.ShowDialog()
+            ' As with the font, Cancel leaves the selection as it is.
+            If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim c = ColorDialog1.Color
-            ' As with the font, the colour in ColorDialog1 is applied whatever button closed the
-            ' dialog.
             RichTextBoxPrintCtrl1.SelectionColor = c
             RichTextBoxPrintCtrl1.DeselectAll()
         Catch ex As Exception
@@ -632,8 +633,8 @@ Public Class Form2
             nome = SaveFileDialog1.FileName
             If nome = "SaveFileDialog1" Then nome = ""
             If nome <> "" Then
-                ' The export uses whatever text is already on the clipboard. The whole document is
-                ' copied there only when the clipboard holds no text.
+                ' The whole document is copied to the clipboard only when the clipboard holds no
+                ' text; the export takes the document's own text either way.
                 If Clipboard.GetText = "" Then
                     RichTextBoxPrintCtrl1.SelectAll()
                     RichTextBoxPrintCtrl1.Copy()
@@ -642,13 +643,13 @@ Public Class Form2
                 End If
                 ' testo_nuovo is assigned before xCreateBlankPdf is called, and it gets only plain
                 ' text, so formatting and pictures are not carried over.
-                testo_nuovo = Clipboard.GetText
+                testo_nuovo = RichTextBoxPrintCtrl1.Text
                 Dim valpag As iTextSharp.text.Rectangle = iTextSharp.text.PageSize.A4
                 PdfManipulation2.xCreateBlankPdf(valpag, nome)
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show("Error: " & ex.Message, lig(45), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub stamp()
@@ -754,9 +755,8 @@ Public Class Form2
         ofd.CheckFileExists = True
         If ofd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             Try
-                ' LoadFile with only a path reads the file as RTF. A file that is not RTF throws
-                ' here and is ignored, and the editor keeps its previous content.
-                RichTextBoxPrintCtrl1.LoadFile(ofd.FileName)
+                ' A file that does not start as RTF is read as plain text.
+                RichTextBoxPrintCtrl1.LoadFile(ofd.FileName, If(File.ReadAllText(ofd.FileName).StartsWith("{\rtf"), RichTextBoxStreamType.RichText, RichTextBoxStreamType.PlainText))
                 acceX(True)
             Catch ex As Exception
             End Try

@@ -11,8 +11,8 @@ Public Class Form4
     Dim filigrana As String
     Dim savefil As String
     ''' <summary>
-    ''' Set True by the open routines when the dialog is cancelled or gives no name; callers read
-    ''' this field, not the function's return value.
+    ''' Set True by the open routines when the dialog is cancelled or gives no name, and by
+    ''' elabora and elabora1 when they fail; callers read this field, not the function's return value.
     ''' </summary>
     Dim vero As Boolean
 
@@ -108,12 +108,12 @@ Public Class Form4
     Private Sub elabora()
         Try
             Dim pdfReader As New iTextSharp.text.pdf.PdfReader(origine)
+            Dim theImportedPdf As PdfReader
+            ' The watermark is read before the output is created: one that can't be read leaves no file.
+            theImportedPdf = New iTextSharp.text.pdf.PdfReader(filigrana)
             ' FileMode.Create truncates an existing file, so the output must not be the source;
             ' Button5 refuses that case.
             Dim pdfStamper As New iTextSharp.text.pdf.PdfStamper(pdfReader, New System.IO.FileStream(savefil, System.IO.FileMode.Create))
-            Dim theImportedPdf As PdfReader
-
-            theImportedPdf = New iTextSharp.text.pdf.PdfReader(filigrana)
 
             Dim underContent As iTextSharp.text.pdf.PdfContentByte
             Dim n As Integer
@@ -142,14 +142,16 @@ Public Class Form4
 
             ' handle error
             MessageBox.Show("Error: " & ex.Message, lig(46), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            vero = True
         End Try
     End Sub
     Private Sub elabora1()
         Try
             Dim pdfReader As New iTextSharp.text.pdf.PdfReader(origine)
+            ' The image is read before the output is created: one that can't be read leaves no file.
+            Dim Im_filigrana As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(filigrana)
             Dim pdfStamper As New iTextSharp.text.pdf.PdfStamper(pdfReader, New System.IO.FileStream(savefil, System.IO.FileMode.Create))
             Dim underContent As iTextSharp.text.pdf.PdfContentByte
-            Dim Im_filigrana As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(filigrana)
             ' ScalePercent is measured against the image's native size, so a later call replaces
             ' this one rather than multiplying it.
             Im_filigrana.ScalePercent(scala)
@@ -163,8 +165,8 @@ Public Class Form4
                 Im_filigrana.Alignment = 1
                 page = pdfReader.GetPageSize(i)
                 ' The longer side sets the scale. ScaledWidth and ScaledHeight reflect the last
-                ' ScalePercent call, which for every page after the first is the one made in the
-                ' previous iteration.
+                ' ScalePercent call, so each page starts again from the one made before the loop.
+                Im_filigrana.ScalePercent(scala)
                 If Im_filigrana.ScaledWidth >= Im_filigrana.ScaledHeight Then
                     widthh = page.Width / Im_filigrana.ScaledWidth * scala
                 Else
@@ -193,6 +195,7 @@ Public Class Form4
 
             ' handle error
             MessageBox.Show("Error: " & ex.Message, lig(46), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            vero = True
         End Try
     End Sub
 
@@ -265,6 +268,7 @@ Public Class Form4
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
 
         ' ELABORAZIONE
+        vero = False
         If poslogo = 0 Then
             elabora()
         End If
@@ -276,6 +280,7 @@ Public Class Form4
         If poslogo <> 0 And centrato <> 0 Then
             PdfManipulation2.AddWatermarkImage(origine, savefil, filigrana)
         End If
+        If vero Then Exit Sub
         ante = savefil
         ' FileProtocolHandler opens the output with the program associated with .pdf;
         ' NormalNoFocus keeps this form in front.

@@ -82,6 +82,7 @@ Public Class Form8
         TrackBar1.Enabled = False
         TrackBar3.Enabled = False
         TrackBar4.Enabled = False
+        If imm.Image IsNot Nothing Then imm.Image.Dispose()
         imm.Image = Nothing
         ToolStripDropDownButton1.Enabled = False
         scalex.Text = "....."
@@ -123,6 +124,7 @@ Public Class Form8
         Dim lettore As New PdfReader(origi)
         ' Only page 1 is measured, and iTextSharp page numbers start at 1.
         page = lettore.GetPageSize(1)
+        lettore.Close()
         w = CInt(page.Width)
         h = CInt(page.Height)
         foglio_dim()
@@ -157,8 +159,8 @@ Public Class Form8
         ' Slider maxima follow the preview, so offsets and sizes stay in preview pixels.
         TrackBar2.Maximum = hf
         TrackBar1.Maximum = wf
-        TrackBar3.Maximum = wf
-        TrackBar4.Maximum = hf
+        TrackBar3.Maximum = hf
+        TrackBar4.Maximum = wf
         scal = w / wf
         scal1 = h / hf
         r_pic()
@@ -205,7 +207,8 @@ Public Class Form8
             dim_pag()
         Catch ex As Exception
             MessageBox.Show("Error: " & ex.Message, lig(46), MessageBoxButtons.OK, MessageBoxIcon.Error)
-            vero = False
+            ' A source that can't be read is no choice either.
+            vero = True
         End Try
     End Function
 
@@ -218,12 +221,17 @@ Public Class Form8
         ToolStripStatusLabel1.Text = lig(66)
         apri_marchio()
         If vero = False Then
+            Try
+                ' Image.FromFile keeps the image file open while imm shows it; refre releases it.
+                imm.Image = System.Drawing.Image.FromFile(immagine)
+            Catch ex As Exception
+                MessageBox.Show("Error: " & ex.Message, lig(46), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End Try
             Button5.Enabled = True
             ToolStripStatusLabel1.Text = lig(67)
             Button4.Enabled = False
             TextBox4.Text = immagine
-            ' Image.FromFile keeps the image file open while imm shows it.
-            imm.Image = System.Drawing.Image.FromFile(immagine)
             r_pic()
         End If
     End Sub

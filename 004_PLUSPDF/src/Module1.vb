@@ -96,6 +96,7 @@ Module Module1
                 ' texts. An empty file leaves lig as Nothing.
                 Erase lig
                 'apre il file txt per leggerlo
+                FileClose(1)
                 FileOpen(1, miofile, OpenMode.Input)
                 'crea un ciclo e legge
                 Do While Not EOF(1)
@@ -110,6 +111,7 @@ Module Module1
                 MessageBox.Show("Error File .TRL .....!")
             End If
         Catch ex As Exception
+            FileClose(1)
             MessageBox.Show("Error: " & ex.Message)
         End Try
     End Sub

@@ -78,6 +78,7 @@ Public Class stampa
         ' of the paper even when the margins are uneven.
         posX = CInt((e.PageBounds.Width - nwidth) / 2.0)
         e.Graphics.DrawImage(im1, posX, posY, nwidth, nheight)
+        im1.Dispose()
     End Sub
 
     Private Sub stampa_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -105,6 +105,7 @@ Namespace Aspose.ThreeD
             Dim maglia As Mesh = Nothing
             Dim mappa As Dictionary(Of Integer, Integer) = Nothing
             Dim cartella As String = Path.GetDirectoryName(Path.GetFullPath(fileName))
+            Dim scala As Double = If(TypeOf opzioni Is Formats.ObjLoadOptions, DirectCast(opzioni, Formats.ObjLoadOptions).Scale, 1.0)
             If opzioni IsNot Nothing Then
                 For Each mtl In opzioni.LookupPaths
                     If File.Exists(mtl) Then LeggiMtl(mtl, materiali)
@@ -133,7 +134,7 @@ Namespace Aspose.ThreeD
                             End If
                         End If
                     Case "v"
-                        punti.Add(New Vector3(Numero(parti(1)), Numero(parti(2)), Numero(parti(3))))
+                        punti.Add(New Vector3(Numero(parti(1)) * scala, Numero(parti(2)) * scala, Numero(parti(3)) * scala))
                     Case "usemtl"
                         If nodo Is Nothing Then nuovoNodo(Path.GetFileNameWithoutExtension(fileName))
                         Dim m As Material = Nothing

@@ -126,6 +126,25 @@ Public Class Tests001
     End Sub
 
     <Fact>
+    Public Sub A_wide_picture_with_a_margin_is_rendered_whole()
+        Dim f = Avvia()
+        Dim larga = NuovoFile("larga.png")
+        Using b As New Bitmap(400, 100), g = Graphics.FromImage(b)
+            g.Clear(Color.Red)
+            b.Save(larga, Imaging.ImageFormat.Png)
+        End Using
+        Using d As New Dialogs(larga)
+            f.ApriToolStripMenuItem.PerformClick()
+        End Using
+        Tests004.Sposta(f.TrackBar2, 1)
+        Using b As New Bitmap(f.PictureBox1.Image)
+            Dim rosso = Riquadro(b, Color.Red)
+            Assert.InRange(rosso.Width / rosso.Height, 4 * 0.94, 4 * 1.06)
+        End Using
+        Tests004.Sposta(f.TrackBar2, 0)
+    End Sub
+
+    <Fact>
     Public Sub Print_after_a_preview_sends_the_fitted_picture_to_the_printer()
         Dim f = Avvia()
         Dim colore = ColoreNuovo()

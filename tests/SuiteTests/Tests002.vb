@@ -39,6 +39,7 @@ Public Class Tests002
         Assert.Equal({"Nodo caricato: Tetra", "Tipo entità: Mesh", "Nodo caricato: Tri", "Tipo entità: Mesh", "Numero totale di nodi caricati: 3"}, f.ListBox1.Items.Cast(Of String)().ToArray())
         Assert.Equal(5, Conta(testo, "facet normal"))
         Assert.StartsWith("solid", File.ReadAllText(testo))
+        Assert.Contains("vertex 3 0 0", File.ReadAllText(testo))
         Dim binario = NuovoFile("uscita_binaria.stl")
         Converti(obj, 0, 2, binario)
         Dim dati = File.ReadAllBytes(binario)

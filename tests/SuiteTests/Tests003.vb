@@ -55,6 +55,8 @@ Public Class Tests003
         Assert.Equal(HorizontalAlignment.Center, Box(f).SelectionAlignment)
         Privato(f, "AggiornaContatori")
         Assert.Contains("Parole: 3  |  Caratteri: 11", f.lblContatore.Text)
+        f.Width += 40
+        Assert.Equal("due", Box(f).SelectedText)
     End Sub
 
     <Fact>
@@ -69,6 +71,7 @@ Public Class Tests003
             f.SalvaToolStripMenuItem.PerformClick()
         End Using
         Assert.Contains("\margl1710", File.ReadAllText(rtf))
+        Assert.DoesNotContain("\lndscpsxn", File.ReadAllText(rtf))
     End Sub
 
     <Fact>

@@ -107,12 +107,19 @@ Public Class Tests004
         Assert.StartsWith("{\rtf", File.ReadAllText(rtf))
         Assert.Contains("Seconda pagina di prova", File.ReadAllText(txt))
         Assert.DoesNotContain("{\rtf", File.ReadAllText(txt))
-        Clipboard.Clear()
+        Clipboard.SetText("appunti di prima")
         Dim nuovo = NuovoFile("testo.pdf")
         Using d As New Dialogs(nuovo)
             f.ToolStripMenuItem8.PerformClick()
         End Using
         Assert.Contains("Seconda pagina di prova", Testo(nuovo))
+        Assert.DoesNotContain("appunti di prima", Testo(nuovo))
+        Dim semplice = NuovoFile("semplice.txt")
+        File.WriteAllText(semplice, "riga uno" & vbLf & "riga due" & vbLf)
+        Using d As New Dialogs(semplice)
+            f.OPENTXT.PerformClick()
+        End Using
+        Assert.Equal("riga uno" & vbLf & "riga due", f.RichTextBoxPrintCtrl1.Text.TrimEnd(ControlChars.Lf))
     End Sub
 
     <Fact>
@@ -169,7 +176,7 @@ Public Class Tests004
     End Function
 
     ''' <summary>Moves a slider as a user does: its value changes, then it scrolls.</summary>
-    Private Shared Sub Sposta(cursore As TrackBar, valore As Integer)
+    Friend Shared Sub Sposta(cursore As TrackBar, valore As Integer)
         cursore.Value = valore
         GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cursore, {EventArgs.Empty})
     End Sub
@@ -204,6 +211,15 @@ Public Class Tests004
     End Sub
 
     <Fact>
+    Public Sub Watermark_with_a_placed_image_has_the_same_size_on_every_page()
+        Dim messaggi As List(Of String) = Nothing
+        Dim uscita = Filigrana(False, Immagine("logo4p.png"), "filigrana_posta.pdf", messaggi)
+        Assert.Equal({PLUS_PDF.Module1.lig(36)}, messaggi)
+        Dim posti = ImmaginiSullePagine(uscita, 0.3F)
+        Assert.Equal(posti(0).Size, posti(1).Size)
+    End Sub
+
+    <Fact>
     Public Sub A_centred_watermark_from_a_file_that_is_no_picture_says_so_and_writes_nothing()
         Dim finta = NuovoFile("finta.png")
         File.WriteAllText(finta, "non una figura")
@@ -232,6 +248,7 @@ Public Class Tests004
             f.Button2.PerformClick()
             f.Button4.PerformClick()
             f.Button5.PerformClick()
+            Assert.Equal({200, 141}, {f.TrackBar3.Maximum, f.TrackBar4.Maximum})
             ' Middle of the sheet's width, top at half its height; 60 x 60 of its 141 x 200; 40 %.
             Sposta(f.TrackBar1, 70)
             Sposta(f.TrackBar2, 100)
@@ -247,6 +264,22 @@ Public Class Tests004
             Assert.InRange(posto.X + posto.Width / 2, a4.Width / 2 - 4, a4.Width / 2 + 4)
             Assert.InRange(posto.Y + posto.Height, a4.Height / 2 - 4, a4.Height / 2 + 4)
         Next
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A_stamp_from_a_file_that_is_no_picture_says_so()
+        Avvia()
+        Dim f As New Form8()
+        f.Show()
+        Dim finta = NuovoFile("finta8.png")
+        File.WriteAllText(finta, "non una figura")
+        Using d As New Dialogs(Pdf("origine8b.pdf", "Uno"), finta)
+            f.Button2.PerformClick()
+            f.Button4.PerformClick()
+            Assert.Single(d.Messages, Function(m) m.StartsWith("Error: "))
+        End Using
+        Assert.False(f.Button5.Enabled)
         f.Close()
     End Sub
 End Class
