@@ -314,8 +314,6 @@ Public Class Form1
             margi = 1 + (TrackBar2.Value * 0.5)
             'LETTURA dimensione attuale immagine
 
-            Dim Wpag As Single = xxx * 37.578
-            Dim Hpag As Single = yyy * 37.578
             ' In pixel
             Dim BMPOriginale As New Drawing.Bitmap(PathImmagineDaRidimensionare)
             Dim immagineMarchio As System.Drawing.Image
@@ -330,9 +328,9 @@ Public Class Form1
             ' ruo again and calls rege(), which recomputes xxx and yyy and ends with
             ' LockWindowUpdate(0).
             If ruo = 0 Then CheckBox2.Checked = False Else CheckBox2.Checked = True
-            ' The page may have turned just above, so its size is read again.
-            Wpag = xxx * 37.578
-            Hpag = yyy * 37.578
+            ' The page size is read after the page may have turned just above.
+            Dim Wpag As Single = xxx * 37.578
+            Dim Hpag As Single = yyy * 37.578
 
             Dim Rapporto_x As Double = Wpag / WidthAttuale
             Dim Rapporto_y As Double = Hpag / HeightAttuale

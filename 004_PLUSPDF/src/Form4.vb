@@ -12,7 +12,8 @@ Public Class Form4
     Dim savefil As String
     ''' <summary>
     ''' Set True by the open routines when the dialog is cancelled or gives no name, and by
-    ''' elabora and elabora1 when they fail; callers read this field, not the function's return value.
+    ''' elabora and elabora1 when they fail; callers read this field, not the function's return
+    ''' value.
     ''' </summary>
     Dim vero As Boolean
 
