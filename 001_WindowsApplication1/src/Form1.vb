@@ -16,9 +16,6 @@ Public Class Form1
 
     Private n_sca As Integer
 
-    Private xx As Integer
-    Private yy As Integer
-
     Private scala(5) As Single
     Private lun(1, 9) As Single
     Private nforma As Integer
@@ -42,8 +39,6 @@ Public Class Form1
 
     End Sub
     Private Sub form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
-        Dim HeightRatio As Double = (Me.Height - Curheight) / Curheight
-        Dim WidthRatio As Double = (Me.Width - Curwidth) / Curwidth
         ' Every resize recomputes the preview and recentres it in the new Panel1 size.
         rege()
         Curheight = Me.Height
@@ -470,7 +465,7 @@ Public Class Form1
             SaveFileDialog1.Filter = "File BMP (*.bmp)|*.bmp|File JPEG (*.jpeg)|*.jpeg|File PNG (*.png)|*.png|File GIF (*.gif)|*.gif|File TIFF (*.tiff)|*.tiff|File WMF (*.wmf)|*.wmf|File EMF (*.emf)|*.emf"
             If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
                 stmpnome = SaveFileDialog1.FileName
-                Dim _scanFilter As Integer = SaveFileDialog1.FilterIndex
+                Dim formato As Integer = SaveFileDialog1.FilterIndex
                 Call carica_formato()
                 Dim immagine As System.Drawing.Bitmap
                 Dim Wpag As Single = pag.Width
@@ -487,7 +482,7 @@ Public Class Form1
                 Pic_defo.Image = immagine
                 ' FilterIndex is 1-based and follows the order of the Filter string, so any new
                 ' entry there needs a matching Case.
-                Select Case _scanFilter
+                Select Case formato
                     Case 1
                         Pic_defo.Image.Save(stmpnome, ImageFormat.Bmp)
                     Case 2
@@ -755,14 +750,14 @@ Public Class Form1
     End Sub
 
     Private Sub picturebox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
-        Dim pictreeview As PictureBox = CType(sender, PictureBox)
+        Dim pict As PictureBox = CType(sender, PictureBox)
         Dim filePaths() As String = CType(e.Data.GetData(DataFormats.FileDrop), String())
         ' DragEnter accepts only file drops; when several files are dropped, only the first is
         ' used.
         If filePaths.Length = 0 Then Exit Sub
         Try
 
-            pictreeview.Image = Image.FromFile(filePaths(0))
+            pict.Image = Image.FromFile(filePaths(0))
             n_immagine = filePaths(0)
             Button9.Enabled = False
             nuovo = ""
@@ -862,9 +857,9 @@ Public Class Form1
         ' Only this menu path asks for confirmation at zoom 1:2 and above; Button4 calls salva1
         ' directly.
         If n_sca > 2 Then
-            Dim yyy As Microsoft.VisualBasic.MsgBoxResult
-            yyy = MsgBox(lig(35) & Chr(10) & lig(36) & Chr(10) & lig(37) + Chr(10) & lig(38), MsgBoxStyle.YesNo)
-            If yyy = MsgBoxResult.Yes Then
+            Dim risposta As Microsoft.VisualBasic.MsgBoxResult
+            risposta = MsgBox(lig(35) & Chr(10) & lig(36) & Chr(10) & lig(37) + Chr(10) & lig(38), MsgBoxStyle.YesNo)
+            If risposta = MsgBoxResult.Yes Then
             Else
                 Exit Sub
             End If

@@ -36,18 +36,18 @@ Module rescale
 
                 'calcolo dimensioni Source
                 '-------------------------
-                Dim int_SrcorWidth As Integer = Immagine.Width
-                Dim int_SrcorHeight As Integer = Immagine.Height
+                Dim int_SourceWidth As Integer = Immagine.Width
+                Dim int_SourceHeight As Integer = Immagine.Height
 
                 'calcolo dimensioni Source convertite in float
                 '---------------------------------------------
-                Dim float_SrcorWidth As Single = CType(int_SrcorWidth, Single)
-                Dim float_SrcorHeight As Single = CType(int_SrcorHeight, Single)
+                Dim float_SourceWidth As Single = int_SourceWidth
+                Dim float_SourceHeight As Single = int_SourceHeight
 
                 'torno al Source
                 '---------------
-                Dim nPercentW As Single = (N_Dim_X / float_SrcorWidth)
-                Dim nPercentH As Single = (N_Dim_Y / float_SrcorHeight)
+                Dim nPercentW As Single = (N_Dim_X / float_SourceWidth)
+                Dim nPercentH As Single = (N_Dim_Y / float_SourceHeight)
 
                 Dim nPercent As Single = 0
 
@@ -60,8 +60,8 @@ Module rescale
                 End If
 
                 '\/ ottengo le nuove dimensioni
-                N_Dim_X = CType((float_SrcorWidth * nPercent), Int32)
-                N_Dim_Y = CType((float_SrcorHeight * nPercent), Int32)
+                N_Dim_X = CType((float_SourceWidth * nPercent), Int32)
+                N_Dim_Y = CType((float_SourceHeight * nPercent), Int32)
 
             End If
 
@@ -139,7 +139,7 @@ Module rescale
             ' The Graphics is released before the bitmap is handed on, because
             ' IngAC_IMMAGINE_RIDIMENSIONA disposes MyImg.
             If Not destGraphics Is Nothing Then
-                DirectCast(destGraphics, IDisposable).Dispose()
+                destGraphics.Dispose()
             End If
         End Try
         Return IngAC_IMMAGINE_RIDIMENSIONA(MyImg, ax, ay, True)
