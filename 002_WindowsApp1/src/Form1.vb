@@ -139,8 +139,7 @@ Public Class Form1
 
 
         If dialog.ShowDialog = DialogResult.OK Then
-            Dim my_file As String = dialog.FileName
-            filobj = my_file
+            filobj = dialog.FileName
             If String.IsNullOrWhiteSpace(filobj) Then
                 MessageBox.Show("File non valido")
             Else
@@ -263,15 +262,15 @@ Public Class Form1
             ' output format means changing all four in the same order.
             Select Case ind1
                 Case 0
-                    Dim loadOpts As New Formats.ObjSaveOptions() With {
+                    Dim saveOpts As New Formats.ObjSaveOptions() With {
                         .EnableMaterials = True,
                         .Verbose = True,
                         .SerializeW = True
                     }
 
                     ' Same naming rule as on load: output C:\out\car.obj adds C:\out\car.mtl.
-                    loadOpts.LookupPaths.Add(outputDir + "\" + outputName + ".mtl")
-                    scene.Save(filglt, loadOpts)
+                    saveOpts.LookupPaths.Add(outputDir + "\" + outputName + ".mtl")
+                    scene.Save(filglt, saveOpts)
 
 
                 Case 1
@@ -279,23 +278,23 @@ Public Class Form1
                 Case 2
                     scene.Save(filglt, Aspose.ThreeD.FileFormat.STLBinary)
                 Case 3
-                    Dim loadOpts As New Formats.PlySaveOptions() With {
+                    Dim saveOpts As New Formats.PlySaveOptions() With {
                         .FlipCoordinate = False
                     }
-                    scene.Save(filglt, loadOpts)
+                    scene.Save(filglt, saveOpts)
 
                 Case 4
-                    Dim loadOpts As New Formats.Discreet3DSSaveOptions() With {
+                    Dim saveOpts As New Formats.Discreet3DSSaveOptions() With {
                         .FlipCoordinateSystem = True
                     }
-                    scene.Save(filglt, loadOpts)
+                    scene.Save(filglt, saveOpts)
 
                 Case 5
-                    Dim loadOpts As New Formats.ColladaSaveOptions() With {
+                    Dim saveOpts As New Formats.ColladaSaveOptions() With {
                         .Indented = True,
                         .TransformStyle = CType(-1, Formats.ColladaTransformStyle)
                     }
-                    scene.Save(filglt, loadOpts)
+                    scene.Save(filglt, saveOpts)
 
                 Case 6
                     scene.Save(filglt, Aspose.ThreeD.FileFormat.Draco)
@@ -468,8 +467,7 @@ Public Class Form1
 
         If dialog.ShowDialog = DialogResult.OK Then
 
-            Dim my_file As String = dialog.FileName
-            filglt = my_file
+            filglt = dialog.FileName
 
             ' Stops the output from overwriting the source when the user picks the same path for
             ' both.

@@ -10,9 +10,8 @@ Module Module1
     Public tempDir As String = Path.GetTempPath()
     Sub immax(filx As String)
         Dim finfo As New FileInfo(filx)
-        Dim accep As String = finfo.FullName
-        Dim filenam As String = finfo.DirectoryName
-        MessageBox.Show(filenam)
+        Dim cartella As String = finfo.DirectoryName
+        MessageBox.Show(cartella)
 
         Dim scene As New Scene()
 
@@ -20,24 +19,24 @@ Module Module1
         scene.Open(filx)
 
         ' Crea una camera per renderizzare
-        Dim cameera As New Camera()
+        Dim camera As New Camera()
         ' Fixed viewpoint: the camera sits at (10,10,10) aimed at the origin, whatever the model's
         ' size or position.
-        Dim cameraNode As Node = scene.RootNode.CreateChildNode("camera", cameera)
+        Dim cameraNode As Node = scene.RootNode.CreateChildNode("camera", camera)
         cameraNode.Transform.Translation = New Vector3(10, 10, 10)
-        cameera.LookAt = New Vector3(0, 0, 0)
+        camera.LookAt = New Vector3(0, 0, 0)
 
         ' Imposta le opzioni di rendering
         Dim renderOptions As New ImageRenderOptions()
-        renderOptions.AssetDirectories.Add(filenam & "\texture")
+        renderOptions.AssetDirectories.Add(cartella & "\texture")
 
 
         ' Imposta percorso di output dell'immagine
-        Dim outputImagePath As String = filenam & "\anteprima_3d.jpg"
+        Dim outputImagePath As String = cartella & "\anteprima_3d.jpg"
 
         ' Renderizza la scena
         Dim imageSize As New Size(256, 256)
-        scene.Render(cameera, outputImagePath, imageSize, Imaging.ImageFormat.Jpeg, renderOptions)
+        scene.Render(camera, outputImagePath, imageSize, Imaging.ImageFormat.Jpeg, renderOptions)
     End Sub
     ''' <summary>
     ''' Ignores mat: every material becomes the same white PBR material with roughness 0.3.
@@ -78,20 +77,19 @@ Module Module1
         Try
             ' Prendi le informazioni del file
             Dim finfo As New FileInfo(filx)
-            Dim accep As String = finfo.FullName
-            Dim filenam As String = finfo.DirectoryName
+            Dim cartella As String = finfo.DirectoryName
             Dim fileName As String = Path.GetFileName(filx) ' Usa Path.GetFileName per ottenere il nome del file
 
             ' Mostra il nome della directory (opzionale)
-            MessageBox.Show(filenam)
+            MessageBox.Show(cartella)
 
             ' Crea una nuova istanza della scena
-            Dim scense As New Aspose.ThreeD.Scene()
+            Dim scene As New Aspose.ThreeD.Scene()
 
-            scense.Open(filx, FileFormat.WavefrontOBJ)
+            scene.Open(filx, FileFormat.WavefrontOBJ)
             ' Only the root's direct children are visited; materials on deeper nodes stay
             ' unchanged.
-            For Each rtnode As Aspose.ThreeD.Node In scense.RootNode.ChildNodes
+            For Each rtnode As Aspose.ThreeD.Node In scene.RootNode.ChildNodes
                 For Each mate As Aspose.ThreeD.Shading.Material In rtnode.Materials
                     mate.SetProperty("doubleSided", True)
                 Next
@@ -101,7 +99,7 @@ Module Module1
             ' Seleziona in quale versione salvare il file
             Select Case inde
                 Case 0
-                    scense.Save(filx, FileFormat.WavefrontOBJ)
+                    scene.Save(filx, FileFormat.WavefrontOBJ)
                 Case Else
 
             End Select

@@ -1,5 +1,0 @@
-''' <summary>
-''' Declares no members, so instances carry no state.
-''' </summary>
-Class RenderTexture
-End Class
