@@ -218,7 +218,7 @@ Partial Public Class Form1
         ' Aggiorna il layout per centrare il foglio in base alla nuova larghezza
         AggiornaLayoutFoglio()
     End Sub
-    Private Sub leggi_orie(ByVal scap As Boolean, ByVal h As Integer, ByVal w As Integer, ByVal ffff As String)
+    Private Sub leggi_orie(ByVal scap As Boolean, ByVal h As Integer, ByVal w As Integer, ByVal filertf As String)
         If scap Then
             BtnCambiaOrientamento.Text = "Imposta Verticale (Portrait)"
         Else

@@ -78,28 +78,26 @@ Partial Public Class Form1
         Dim rtfContent As String = rtb.Rtf
 
         ' Determina la geometria della pagina dalle PrintDocument settings
-        Dim Scriviorientamento As String
+        Dim geometria As String
         Dim isLandscape As Boolean = PrintDocument1.DefaultPageSettings.Landscape
 
         ' 16838 x 11906 twips is 29.7 x 21 cm (A4), with width and height swapped for portrait.
         ' Each margin of 1417 twips is about 2.5 cm (1417 / 567).
         If isLandscape Then
             ' Definisci il codice geometrico per il formato orizzontale
-            Scriviorientamento = "\landscape\paperw16838\paperh11906\margl1417\margr1417\margt1417\margb1417 "
+            geometria = "\landscape\paperw16838\paperh11906\margl1417\margr1417\margt1417\margb1417 "
         Else
             ' Definisci il codice geometrico per il formato verticale
-            Scriviorientamento = "\Portrait\paperw11906\paperh16838\margl1417\margr1417\margt1417\margb1417 "
+            geometria = "\Portrait\paperw11906\paperh16838\margl1417\margr1417\margt1417\margb1417 "
         End If
 
         ' The geometry is inserted at index 6, the length of "{\rtf1", so it follows the header
         ' directly. The trailing space ends the last control word, \margb1417, before the original
         ' content resumes.
-        Dim senzaNumeroAllInizio As String = Scriviorientamento
-
         ' Salva il file RTF con la nuova geometria
         If rtfContent.StartsWith("{\rtf1") Then
             ' Inserisci il codice geometrico subito dopo {\rtf1
-            Dim risultatoFinale As String = rtfContent.Insert(6, senzaNumeroAllInizio)
+            Dim risultatoFinale As String = rtfContent.Insert(6, geometria)
             ' Encoding.ASCII writes any character above 127 as '?', so the RTF text must carry
             ' such characters only as RTF escapes.
             System.IO.File.WriteAllText(percorsoFile, risultatoFinale, System.Text.Encoding.ASCII)
@@ -283,11 +281,11 @@ Partial Public Class Form1
 
         Try
 
-            Dim iner As String
-            Dim outer As String
+            Dim origine As String
+            Dim destinazione As String
 
             If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-                iner = OpenFileDialog1.FileName
+                origine = OpenFileDialog1.FileName
             Else
                 ' Cancelling either dialog stops here, before anything is converted or written.
                 MessageBox.Show("File non valido!")
@@ -299,18 +297,18 @@ Partial Public Class Form1
             SaveFileDialog1.FileName = ""
 
             If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
-                outer = SaveFileDialog1.FileName
+                destinazione = SaveFileDialog1.FileName
             Else
                 MessageBox.Show("File non valido!")
                 Exit Sub
             End If
 
-            ConvertToRtf.Program.prendi(iner, outer)
+            ConvertToRtf.Program.prendi(origine, destinazione)
 
             ' The converted file is changed on disk before apri_nuovo loads it.
-            EliminazionePrimaRigaRTF(outer)
+            EliminazionePrimaRigaRTF(destinazione)
 
-            apri_nuovo(outer)
+            apri_nuovo(destinazione)
 
         Catch ex As Exception
             MessageBox.Show("Errore durante l'apertura del file: " & ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -367,8 +367,7 @@ Partial Public Class Form1
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' When CHIUDI is set, the close is cancelled and chiu() handles it. Otherwise the form
         ' closes with no prompt.
-        Dim chek As Boolean = CHIUDI
-        If chek Then
+        If CHIUDI Then
 
             e.Cancel = True
             chiu()
@@ -382,9 +381,9 @@ Partial Public Class Form1
         For Each pathFile As String In My.Settings.FileRecenti
             ' The menu text must stay the full path, because FileRecente_Click opens btn.Text as a
             ' file path.
-            Dim tem As New ToolStripMenuItem(pathFile)
-            AddHandler tem.Click, AddressOf FileRecente_Click
-            MenuFileRecenti.DropDownItems.Add(tem)
+            Dim voce As New ToolStripMenuItem(pathFile)
+            AddHandler voce.Click, AddressOf FileRecente_Click
+            MenuFileRecenti.DropDownItems.Add(voce)
         Next
     End Sub
     Public Sub Agg(ByVal pathFile As String)

@@ -145,8 +145,8 @@ Public Class Form3
         ' first printer is used.
         If ComboBox1.Items.Count > 0 Then
             ' Imposta come predefinita la stampante di sistema
-            Dim sampe As New PrinterSettings()
-            Dim defaultPrinterName As String = sampe.PrinterName
+            Dim stampantePredefinita As New PrinterSettings()
+            Dim defaultPrinterName As String = stampantePredefinita.PrinterName
             Dim defaultIndex As Integer = ComboBox1.Items.IndexOf(defaultPrinterName)
 
             If defaultIndex <> -1 Then
@@ -412,13 +412,13 @@ Public Class Form3
         confinit.Left = e.MarginBounds.Left * 14.4
         confinit.Right = e.MarginBounds.Right * 14.4
 
-        Dim camper As IntPtr = e.Graphics.GetHdc()
+        Dim hdc As IntPtr = e.Graphics.GetHdc()
 
         Dim pagine As New FORMATRANGE
         pagine.chrg.cpMax = AdvancedRichTextBoxn1.TextLength
         pagine.chrg.cpMin = checkPrintIndex
-        pagine.hdc = camper
-        pagine.hdcTarget = camper
+        pagine.hdc = hdc
+        pagine.hdcTarget = hdc
         pagine.rc = confinit
         pagine.rcPage = pagina
 
@@ -434,7 +434,7 @@ Public Class Form3
         res = SendMessage(AdvancedRichTextBoxn1.Handle, EM_FORMATRANGE, wParam, lParam)
         Marshal.FreeCoTaskMem(lParam)
 
-        e.Graphics.ReleaseHdc(camper)
+        e.Graphics.ReleaseHdc(hdc)
         checkPrintIndex = res.ToInt32()
 
         If checkPrintIndex < AdvancedRichTextBoxn1.TextLength Then
@@ -553,10 +553,10 @@ Public Class Form3
 
 
         ' 1. Recupera l'impostazione corrente
-        Dim Variorientation As Boolean = PrintDocument1.DefaultPageSettings.Landscape
+        Dim orizzontaleAttuale As Boolean = PrintDocument1.DefaultPageSettings.Landscape
 
         ' 2. Inverti lo stato e imposta la nuova orientazione
-        If Variorientation Then
+        If orizzontaleAttuale Then
             ' Se è Landscape (vero), impostalo su Portrait (falso)
             PrintDocument1.DefaultPageSettings.Landscape = False
             AdvancedRichTextBoxn1.Width = 800
