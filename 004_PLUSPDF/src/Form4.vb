@@ -116,21 +116,21 @@ Public Class Form4
             ' Button5 refuses that case.
             Dim pdfStamper As New iTextSharp.text.pdf.PdfStamper(pdfReader, New System.IO.FileStream(savefil, System.IO.FileMode.Create))
 
-            Dim underContent As iTextSharp.text.pdf.PdfContentByte
+            Dim overContent As iTextSharp.text.pdf.PdfContentByte
             Dim n As Integer
             Dim i As Integer
             n = pdfReader.NumberOfPages
             For i = 1 To n Step 1
                 ' Over-content is drawn above the existing page content.
-                underContent = pdfStamper.GetOverContent(i)
+                overContent = pdfStamper.GetOverContent(i)
                 ' DIPENDE DALL'ORDINE IN CUI SONO MESSE LE ROUTINE IN CONTENT SE SOVRAPPORRE O SOTTOPORRE
-                Dim gstate_15 As New iTextSharp.text.pdf.PdfGState
+                Dim gstate As New iTextSharp.text.pdf.PdfGState
                 ' vtra runs from 0.01 to 1.0; slider 50 gives 0.5.
-                gstate_15.FillOpacity = vtra 'trasp
-                underContent.SetGState(gstate_15)
+                gstate.FillOpacity = vtra 'trasp
+                overContent.SetGState(gstate)
                 ' Page 1 of the watermark PDF is placed unscaled, lower-left corner at the page
                 ' origin, on every page.
-                underContent.AddTemplate(pdfStamper.GetImportedPage(theImportedPdf, 1), 0, 0)
+                overContent.AddTemplate(pdfStamper.GetImportedPage(theImportedPdf, 1), 0, 0)
             Next i
             pdfStamper.FormFlattening = True
             ' The stamper is closed before the readers because it still reads from them while
@@ -152,16 +152,16 @@ Public Class Form4
             ' The image is read before the output is created: one that can't be read leaves no file.
             Dim Im_filigrana As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(filigrana)
             Dim pdfStamper As New iTextSharp.text.pdf.PdfStamper(pdfReader, New System.IO.FileStream(savefil, System.IO.FileMode.Create))
-            Dim underContent As iTextSharp.text.pdf.PdfContentByte
+            Dim overContent As iTextSharp.text.pdf.PdfContentByte
             ' ScalePercent is measured against the image's native size, so a later call replaces
             ' this one rather than multiplying it.
             Im_filigrana.ScalePercent(scala)
-            Dim widthh As Single
+            Dim percentuale As Single
             Dim page As iTextSharp.text.Rectangle
             Dim i As Integer = 1
             Dim n As Integer
             n = pdfReader.NumberOfPages
-            Dim gstate_15 As PdfGState
+            Dim gstate As PdfGState
             For i = 1 To n Step 1
                 Im_filigrana.Alignment = 1
                 page = pdfReader.GetPageSize(i)
@@ -169,24 +169,24 @@ Public Class Form4
                 ' ScalePercent call, so each page starts again from the one made before the loop.
                 Im_filigrana.ScalePercent(scala)
                 If Im_filigrana.ScaledWidth >= Im_filigrana.ScaledHeight Then
-                    widthh = page.Width / Im_filigrana.ScaledWidth * scala
+                    percentuale = page.Width / Im_filigrana.ScaledWidth * scala
                 Else
-                    widthh = page.Height / Im_filigrana.ScaledHeight * scala
+                    percentuale = page.Height / Im_filigrana.ScaledHeight * scala
                 End If
                 If ruota <> 0 Then
                     ' Rotation is in radians; 1.571 is about pi/2, i.e. 90 degrees. It is never
                     ' cleared, so it stays on for every later page.
                     Im_filigrana.Rotation = 1.571F
                 End If
-                Im_filigrana.ScalePercent(widthh)
+                Im_filigrana.ScalePercent(percentuale)
                 Im_filigrana.Alignment = 1
                 ' DIPENDE DALL'ORDINE IN CUI SONO MESSE LE ROUTINE IN CONTENT SE SOVRAPPORRE O SOTTOPORRE
                 Im_filigrana.SetAbsolutePosition(xpos, ypos)
-                underContent = pdfStamper.GetOverContent(i)
-                gstate_15 = New iTextSharp.text.pdf.PdfGState
-                gstate_15.FillOpacity = vtra 'trasp
-                underContent.SetGState(gstate_15)
-                underContent.AddImage(Im_filigrana)
+                overContent = pdfStamper.GetOverContent(i)
+                gstate = New iTextSharp.text.pdf.PdfGState
+                gstate.FillOpacity = vtra 'trasp
+                overContent.SetGState(gstate)
+                overContent.AddImage(Im_filigrana)
             Next i
             pdfStamper.FormFlattening = True
             pdfStamper.Close()

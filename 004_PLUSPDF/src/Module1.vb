@@ -17,7 +17,7 @@ Module Module1
     Public total As String
     Public eli As Integer
     Public lingua As String
-    Public pipo As String
+    Public immagine_stampa As String
     Public dir_cadvet As String
     Public c_lingua As Integer
     Public lig() As String
@@ -34,7 +34,7 @@ Module Module1
     Public mright As Integer
     Public mleft As Integer
     Public mtop As Integer
-    Public mbotton As Integer
+    Public mbottom As Integer
     Public scala As Integer
     Public insetesto As Integer
     Public titolo As String
@@ -162,7 +162,7 @@ Module Module1
                 readscr = LineInput(1)
                 mtop = Val(readscr)
                 readscr = LineInput(1)
-                mbotton = Val(readscr)
+                mbottom = Val(readscr)
 
                 readscr = LineInput(1)
                 scala = Val(readscr)
@@ -191,7 +191,7 @@ Module Module1
                 mleft = 100
                 mright = 100
                 mtop = 100
-                mbotton = 100
+                mbottom = 100
                 scala = 50
                 insetesto = 0
                 centro = 0
@@ -235,7 +235,7 @@ Module Module1
             PrintLine(1, Str(mleft))
             PrintLine(1, Str(mright))
             PrintLine(1, Str(mtop))
-            PrintLine(1, Str(mbotton))
+            PrintLine(1, Str(mbottom))
 
             PrintLine(1, Str(scala))
             PrintLine(1, Str(insetesto))

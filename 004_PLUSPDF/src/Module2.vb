@@ -38,13 +38,13 @@ Module Module2
             'CREIAMO UNA BITMAP PER CONTENERE LA NOSTRA IMMAGINE
             Dim BMP_Immagine_Ridimensionata As New Drawing.Bitmap(N_Dim_X, N_Dim_Y)
             'CREIAMO UN OGGETTO GDI CHE CONTERRA LA NOSTRA IMMAGINE RIDIMENSIONATA
-            Using gpx As Drawing.Graphics = Drawing.Graphics.FromImage(DirectCast(BMP_Immagine_Ridimensionata, System.Drawing.Image))
+            Using gpx As Drawing.Graphics = Drawing.Graphics.FromImage(BMP_Immagine_Ridimensionata)
                 'AVVIAMO IL DISEGNO DELLA BITMAP ALLE RISOLUZIONI RICHIESTE IN X ED Y
                 gpx.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
                 gpx.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
                 gpx.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
                 'disegnamo quindi nelle dimensioni volute
-                gpx.DrawImage(DirectCast(Immagine, System.Drawing.Image), 0, 0, N_Dim_X, N_Dim_Y)
+                gpx.DrawImage(Immagine, 0, 0, N_Dim_X, N_Dim_Y)
             End Using
             Immagine.Dispose()
             'RESTITUISCIAMO IN RETURN LA BITMAP RIDIMENSIONATA

@@ -19,7 +19,7 @@ Public Class SplashScreen1
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-            pipo = OpenFileDialog1.FileName
+            immagine_stampa = OpenFileDialog1.FileName
             stampa.ShowDialog()
         End If
     End Sub

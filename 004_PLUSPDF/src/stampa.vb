@@ -45,8 +45,8 @@ Public Class stampa
         Dim im1 As System.Drawing.Image = Image.FromFile(fil)
 
         'Qui è necessario convertire la dimensione dei margini in pixel utilizzabili con l'immagine originale
-        Dim ratioX As Double = CDbl(e.MarginBounds.Width) / CDbl(im1.Width)
-        Dim ratioY As Double = CDbl(e.MarginBounds.Height) / CDbl(im1.Height)
+        Dim ratioX As Double = e.MarginBounds.Width / im1.Width
+        Dim ratioY As Double = e.MarginBounds.Height / im1.Height
         Dim nwidth As Integer = im1.Width
         Dim nheight As Integer = im1.Height
 
@@ -86,7 +86,7 @@ Public Class stampa
         carica_form9()
         ' The path is read here once, but the file is opened again on every printed page, so it
         ' must still exist when printing starts.
-        fil = pipo
+        fil = immagine_stampa
         leggi_printer()
     End Sub
 
