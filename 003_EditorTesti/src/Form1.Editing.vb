@@ -50,7 +50,6 @@ Partial Public Class Form1
     End Structure
 
     Private WithEvents printDoc As New PrintDocument()
-    Dim textToPrint As String = ""
     Private checkPrintIndex As Integer = 0
     Dim impostazioniPagina As New PageSettings()
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -123,7 +123,6 @@ Partial Public Class Form1
             ' This keeps only A3, A4, A5 and Letter. The Not(...) part is true for A4, A5 or
             ' Letter, and the OrElse adds A3.
             If Not (carta.Kind <> PaperKind.A4 AndAlso carta.Kind <> PaperKind.A5 AndAlso carta.Kind <> PaperKind.Letter) OrElse carta.Kind = PaperKind.A3 Then
-                Dim displayString As String = $"{carta.PaperName} ({carta.Kind})"
                 ' The PaperSize object itself is stored, which is what the DirectCast in
                 ' cmbFormatoCarta_SelectedIndexChanged relies on.
                 cmbFormatoCarta.Items.Add(carta)

@@ -44,7 +44,6 @@ Public Class Form3
     Private WithEvents printDoc As New PrintDocument()
 
     ' Contiene il testo da stampare
-    Private textToPrint As String = ""
     Private indice1 As Int32
 
 
@@ -56,9 +55,6 @@ Public Class Form3
     End Sub
 
     Private Sub Form3_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-
-        Dim colore As Color = Color.FromArgb(171, 171, 171)
-
 
         ' 1. Inizializza elenco stampanti
         InizializzaElencoStampanti()
@@ -214,11 +210,11 @@ Public Class Form3
     ''' Margins go first because the page count depends on the wrap width they set.
     ''' </summary>
     Private Sub AggiornaLayoutFoglio()
-        ApplicaMarginiAVideox()
+        ApplicaMarginiAVideo()
         AggiornaContatori()
     End Sub
 
-    Private Sub ApplicaMarginiAVideox()
+    Private Sub ApplicaMarginiAVideo()
         ' Margins are in hundredths of an inch; 0.96 turns them into pixels at 96 pixels per inch,
         ' so a 50 margin becomes 48 pixels.
         Dim margineSx As Integer = impostazioniPagina.Margins.Left * 0.96
@@ -363,7 +359,6 @@ Public Class Form3
     Private Sub AggiornaContatori()
         ' Testo pulito per contare le parole
         Dim testoPulito As String = AdvancedRichTextBoxn1.Text.Trim()
-        Dim totalechar As Integer = AdvancedRichTextBoxn1.Text.Length ' comprende anche gli spazi
         Dim totaleparole As Integer = 0
 
         ' Ricava le parole
@@ -676,7 +671,6 @@ Public Class Form3
             ' Accetta solo formati standard (A4, A5, Letter, A3)
             If (pSize.Kind = PaperKind.A4 OrElse pSize.Kind = PaperKind.A5 OrElse pSize.Kind = PaperKind.Letter) OrElse (pSize.Kind = PaperKind.A3) Then
 
-                Dim displayText As String = $"{pSize.PaperName} ({pSize.Kind})"
                 ' The PaperSize object itself is stored, which the selection handler relies on
                 ' when casting SelectedItem back.
                 cmbFormatoCarta.Items.Add(pSize)
@@ -723,8 +717,6 @@ Public Class Form3
 
             ' 2. Aggiorna l'oggetto PageSettings (e quindi PrintDocument1 per le stampe ecc..)
             PrintDocument1.DefaultPageSettings.PaperSize = selectedPaperSize
-
-            Dim selectedIndex As String = cmbFormatoCarta.SelectedItem.ToString()
 
             indice1 = cmbFormatoCarta.SelectedIndex
 
