@@ -720,7 +720,7 @@ Public Class Form2
     ''' Resets the print position before every job. A preview followed by a real print would
     ''' otherwise start at the end of the text and produce nothing.
     ''' </summary>
-    Private Sub PrintDocument1_BrginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
         ' PRINT
         stamp0 = 0
 
